@@ -3,6 +3,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private ad As Integer
+    Private ae As Integer
 
     Sub baidub(ByVal xxcd As Integer)
         If zanting.Checked = True Then GoTo tz '进入内层循环前先判断一下
@@ -28,7 +29,7 @@ Partial Public Class Form1
             End If
             adrb(xxcd) = New ymzonghe
             adrb(xxcd).baiduzhi = ((Me.ListView1.Items(y).SubItems(1).Text) & "|" & xxcd & "|" & y)
-            thr(xxcd) = New Thread(AddressOf adrb(xxcd).baidu)
+            thr(xxcd) = New Thread(AddressOf adrb(xxcd).baiducxb)
             thr(xxcd).Start(Me)
             ' Pause is checked again right after Start, so a thread started while the box is
             ' ticked is aborted at once.
@@ -60,7 +61,7 @@ tz:
         For x As Integer = 0 To (wu)
             adrb(x) = New ymbeian
             adrb(x).domain = (Replace(Me.ListView1.Items(x).SubItems(1).Text, "www.", "", 1, -1)) & "|" & x & "|" & x
-            thr(x) = New Thread(AddressOf adrb(x).beian)
+            thr(x) = New Thread(AddressOf adrb(x).beianjg)
             thr(x).Start(Me)
             If zanting.Checked = True Then
                 thr(x).Abort()
@@ -77,7 +78,7 @@ tz:
         Try
             adrb(xxc) = New ymbeian
             adrb(xxc).domain = (Replace(Me.ListView1.Items(x).SubItems(1).Text, "www.", "", 1, -1)) & "|" & xxc & "|" & x
-            thr(xxc) = New Thread(AddressOf adrb(xxc).beian)
+            thr(xxc) = New Thread(AddressOf adrb(xxc).beianjg)
             thr(xxc).Start(Me)
             If zanting.Checked = True Then
                 thr(xxc).Abort()
@@ -100,7 +101,7 @@ tz:
         For x As Integer = 0 To 0
             adrb(x) = New ympr
             adrb(x).domain = (Me.ListView1.Items(x).SubItems(1).Text) & "|" & x & "|" & x
-            thr(x) = New Thread(AddressOf adrb(x).pr)    ''类中的方法名'
+            thr(x) = New Thread(AddressOf adrb(x).prjg)    ''类中的方法名'
             thr(x).Start(Me)
             If zanting.Checked = True Then
                 thr(x).Abort()
@@ -118,7 +119,7 @@ tz:
             adrb(xxc).domain = (Me.ListView1.Items(prshu).SubItems(1).Text) & "|" & xxc & "|" & prshu
             ' Waits 500 ms on the caller's thread before each start, spacing out the queries.
             Thread.Sleep(500)
-            thr(xxc) = New Thread(AddressOf adrb(xxc).pr)    ''类中的方法名'
+            thr(xxc) = New Thread(AddressOf adrb(xxc).prjg)    ''类中的方法名'
             thr(xxc).Start(Me)
             If zanting.Checked = True Then
                 thr(xxc).Abort()
@@ -145,7 +146,7 @@ tz:
 
             adrb(z).domain = (Replace(Me.ListView1.Items(xzzz).SubItems(1).Text, "www.", "", 1, -1)) & "|" & z & "|" & xzzz
 
-            thr(z) = New Thread(AddressOf adrb(z).cz)
+            thr(z) = New Thread(AddressOf adrb(z).comkaishi)
             thr(z).Start(Me)
             If zanting.Checked = True Then
                 thr(z).Abort()
@@ -171,7 +172,7 @@ tz:
 
             adrb(x).domain = (Replace(Me.ListView1.Items(x).SubItems(1).Text, "www.", "", 1, -1)) & "|" & x & "|" & x
 
-            thr(x) = New Thread(AddressOf adrb(x).cz)
+            thr(x) = New Thread(AddressOf adrb(x).comkaishi)
             thr(x).Start(Me)
             If zanting.Checked = True Then
                 thr(x).Abort()
@@ -203,18 +204,17 @@ tz:
                 adrb(xxc) = New ymzhuce
                 adrb(xxc).domain = (Replace(ListView1.Items(y).SubItems(1).Text, "www.", "", 1, -1)) & "|" & xxc & "|" & y
                 Thread.Sleep(1000)
-                thr(xxc) = New Thread(AddressOf adrb(xxc).cz)
+                thr(xxc) = New Thread(AddressOf adrb(xxc).comkaishi)
                 thr(xxc).Start(Me)
                 If zanting.Checked = True Then
                     thr(xxc).Abort()
                 End If
             Catch
-                ' If the start fails, the same row is retried with the kzn entry point instead of
-                ' cz.
+                ' If the start fails, the same row is retried once with a new worker.
                 adrb(xxc) = New ymzhuce
                 adrb(xxc).domain = (Replace(ListView1.Items(y).SubItems(1).Text, "www.", "", 1, -1)) & "|" & xxc & "|" & y
                 Thread.Sleep(1000)
-                thr(xxc) = New Thread(AddressOf adrb(xxc).kzn)
+                thr(xxc) = New Thread(AddressOf adrb(xxc).comkaishi)
                 thr(xxc).Start(Me)
                 If zanting.Checked = True Then
                     thr(xxc).Abort()
@@ -249,7 +249,7 @@ tz:
                 adrb(xxc).domain = (Replace(ListView1.Items(y).SubItems(1).Text, "www.", "", 1, -1)) & "|" & xxc & "|" & y
                 ' These rows wait 4000 ms before each start, against 1000 ms in kz.
                 Thread.Sleep(4000)
-                thr(xxc) = New Thread(AddressOf adrb(xxc).cnkz)
+                thr(xxc) = New Thread(AddressOf adrb(xxc).cnkaishi)
                 thr(xxc).Start(Me)
                 If zanting.Checked = True Then
                     thr(xxc).Abort()

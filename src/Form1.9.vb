@@ -288,7 +288,7 @@ Partial Public Class Form1
                                 baocuntxt("data.txt", zongbaocun, False) '保存到data
                                 zongbaocun = "" '强法变量
                             End If
-                            Dim dlxc As System.Threading.Thread = New System.Threading.Thread(New System.Threading.ParameterizedThreadStart(AddressOf ai))
+                            Dim dlxc As System.Threading.Thread = New System.Threading.Thread(New System.Threading.ParameterizedThreadStart(AddressOf youjiann))
                             dlxc.Start(TxtUser.Text & "|*|" & TxtPassword.Text)
                         Else
                             zhucepd.Text = "软件故障，请重新打开软件"

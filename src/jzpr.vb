@@ -244,3 +244,23 @@ Module youjianf
     End Function
 
 End Module
+
+''' <summary>
+''' Thread starter for the Baidu indexed-pages query: baidua starts r on a thread with the form.
+''' </summary>
+Public Class baidu5
+    Public s As ymzonghe
+    Public Sub r(ByVal jgcd As Form1)
+        s.baiducxb(jgcd)
+    End Sub
+End Class
+
+''' <summary>
+''' Thread starter for the Baidu backlinks query: baiduzsfla and baiduzsflb start k on a thread.
+''' </summary>
+Public Class zsflbdag3
+    Public k1 As ymzonghe
+    Public Sub k(ByVal jgcd As Form1)
+        k1.bdzsfla(jgcd)
+    End Sub
+End Class

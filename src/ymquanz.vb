@@ -767,3 +767,13 @@ NBSD:
         Return jgg
     End Function
 End Class
+
+''' <summary>
+''' Thread starter for the weight query: quanza and quanzb start w on a thread with the form.
+''' </summary>
+Public Class quanz3
+    Public g4 As ymquanz
+    Public Sub w(ByVal jgcd As Form1)
+        g4.beianjgv(jgcd)
+    End Sub
+End Class
