@@ -62,4 +62,8 @@ Partial Class Form1
     Friend WithEvents xuanbaohan As System.Windows.Forms.RadioButton
     Friend WithEvents xuankaitou As System.Windows.Forms.RadioButton
 
+    'PLACEHOLDER: the layout helper replaces this with the real InitializeComponent
+    Private Sub InitializeComponent()
+    End Sub
+
 End Class
