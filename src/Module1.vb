@@ -12,12 +12,12 @@ Module Module1
     Public xiaxianqk As String = ""
     Public cgljie As String = "", banx As String = "", namej As String = "", zhidao As String = "", godalj As String = "", baiducwc As String = "", cwc360 As String = "", sougoucwc As String = ""
     Public commi As String = "", netmi As String = "", orgmi As String = "", comi As String = "", ccmi As String = "", infomi As String = "", bizmi As String = "", cnmi As String = "", cnqtmi As String = "", zongyymm As String = "", comip As String = "", netip As String = ""
-    Public ccip As String = "199.7.52.61"
-    Public bizip As String = "209.173.53.169"
-    Public coip As String = "156.154.25.94"
-    Public orgip As String = "199.15.84.131"
-    Public infoip As String = "199.15.85.130"
-    Public cnip As String = "218.241.97.14"
+    Public ccip As String = If(Environment.GetEnvironmentVariable("WHOIS_HOST"), "199.7.52.61")
+    Public bizip As String = If(Environment.GetEnvironmentVariable("WHOIS_HOST"), "209.173.53.169")
+    Public coip As String = If(Environment.GetEnvironmentVariable("WHOIS_HOST"), "156.154.25.94")
+    Public orgip As String = If(Environment.GetEnvironmentVariable("WHOIS_HOST"), "199.15.84.131")
+    Public infoip As String = If(Environment.GetEnvironmentVariable("WHOIS_HOST"), "199.15.85.130")
+    Public cnip As String = If(Environment.GetEnvironmentVariable("WHOIS_HOST"), "218.241.97.14")
 
     Public xinhao, cf, shuju, xinhao1 As String
 
