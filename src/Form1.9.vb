@@ -219,7 +219,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Label38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zhuce.Click, Label43.Click, Label38.Click, Label42.Click, shoudongkaitong.Click, zhifudianji.Click, Label44.Click, Label45.Click, Label46.Click
+    Private Sub Label38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zhuce.Click, Button5.Click, Label43.Click, Label38.Click, Label42.Click, shoudongkaitong.Click, zhifudianji.Click, Label44.Click, Label45.Click, Label46.Click
         Dim Senderjiancc As String = sender.name
         If Senderjiancc = "Button5" Then
             TxtUser.Text = ""
