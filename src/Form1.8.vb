@@ -310,7 +310,7 @@ Partial Public Class Form1
 
                     srinput = InputBox("请输入要删除的网址如：http://www.万网.com", "删除网址", "http://")
                     If InStr(srinput, "http://") = 0 Then
-                        srinput = "http://" & srinput & "[]"
+                        srinput = "http://" & srinput
                     End If
 
 

@@ -36,7 +36,35 @@ Public Module Ui
             Thread.Sleep(100)
             Window = Application.OpenForms.OfType(Of Form1).FirstOrDefault(Function(f) f.Visible)
         Loop
+        ' The start-up sign-in runs on its own thread and ends by enabling the query button.
+        WaitFor(Function() Window.kaishian.Enabled)
     End Sub
+
+    ''' <summary>Empties the result lists and what earlier steps left, as a new query would.</summary>
+    Public Sub Fresh()
+        Start()
+        Run(Sub()
+                Window.ListView1.Items.Clear()
+                Window.ListView2.Items.Clear()
+                Window.kaishian.Text = "开 始 查 询"
+            End Sub)
+        Answers.Clear()
+        SyncLock Messages
+            Messages.Clear()
+        End SyncLock
+    End Sub
+
+    ''' <summary>Types names into the input box and adds them with the add button.</summary>
+    Public Sub AddDomains(ByVal ParamArray names() As String)
+        Run(Sub()
+                Window.TxtFile1.Text = String.Join(vbCrLf, names)
+                Click(Window.Button6)
+            End Sub)
+    End Sub
+
+    Public Function Column(ByVal index As Integer) As String()
+        Return [Get](Function() Window.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(index).Text).ToArray())
+    End Function
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
@@ -63,6 +91,8 @@ Public Module Ui
     Public Function Run(ByVal stap As Action) As Exception
         Start()
         Dim fout As Exception = Nothing
+        ' Without the caller's context, so My.Forms in the step is the UI thread's own.
+        Dim flow = ExecutionContext.SuppressFlow()
         Window.Invoke(Sub()
                           Try
                               stap()
@@ -70,6 +100,7 @@ Public Module Ui
                               fout = ex
                           End Try
                       End Sub)
+        flow.Undo()
         Return fout
     End Function
 
