@@ -1,8 +1,34 @@
 Public Class StartTests
+    Private Shared Function DataTxt() As String
+        Return IO.File.ReadAllText(IO.Path.Combine(Ui.WorkDir, "data.txt"))
+    End Function
+
     <Fact>
-    Public Sub J1_StartWritesDataAndEnablesQuery()
+    Public Sub J1_StartSignsInTakesAddressesAndEnablesQuery()
         Ui.Start()
+        Assert.True(Ui.Get(Function() Ui.Window.kaishian.Enabled))
+        Assert.Contains("[会员][][][][会员]", DataTxt())
+        ' The automatic sign-in with the test account is refused, with the program's own texts.
+        Assert.Equal("登陆失败！账号或者密码错误", Ui.Get(Function() Ui.Window.Label36.Text))
+        Assert.Equal("提示：请先免费注册/登陆会员", Ui.Get(Function() Ui.Window.Label44.Text))
+        ' The reply's service addresses are taken, and the update check read its addresses.
+        Assert.Equal("127.0.0.1", Module1.comip)
+        Assert.StartsWith("http://", Module1.cgljie)
+        Assert.StartsWith("http://", Module1.namej)
+        Assert.EndsWith("update.exe", denglvbufen.gengxindizhi)
+        Assert.StartsWith("http://", denglvbufen.beiandizhi)
+    End Sub
+
+    <Fact>
+    Public Sub J1_IncompleteDataTxtIsWrittenAgainAtStart()
+        Ui.Start()
+        IO.File.WriteAllText(IO.Path.Combine(Ui.WorkDir, "data.txt"), "[会员][]a@b.example[]pw[][会员]")
+        Ui.Run(Sub()
+                   Ui.Window.kaishian.Enabled = False
+                   Ui.Window.Timer6.Enabled = True
+               End Sub)
         Ui.WaitFor(Function() Ui.Window.kaishian.Enabled)
-        Assert.Contains("[会员]", IO.File.ReadAllText(IO.Path.Combine(Ui.WorkDir, "data.txt")))
+        Assert.Contains("[采集规则]", DataTxt())
+        Assert.Contains("[会员][][][][会员]", DataTxt())
     End Sub
 End Class

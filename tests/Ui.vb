@@ -36,6 +36,8 @@ Public Module Ui
             Thread.Sleep(100)
             Window = Application.OpenForms.OfType(Of Form1).FirstOrDefault(Function(f) f.Visible)
         Loop
+        ' The pointer rests off the window, so no real mouse moves reach its hover handlers.
+        Run(Sub() Cursor.Position = New Point(0, 0))
         ' The start-up sign-in runs on its own thread and ends by enabling the query button.
         WaitFor(Function() Window.kaishian.Enabled)
     End Sub

@@ -1,0 +1,36 @@
+Public Class LinkTests
+    Private Shared Function Opened() As String
+        Dim log As String = IO.Path.Combine(Ui.WorkDir, "rundll32.log")
+        Return If(IO.File.Exists(log), IO.File.ReadAllText(log), "")
+    End Function
+
+    <Fact>
+    Public Sub J24_SiteAndHelpLinksGoToTheBrowser()
+        Ui.Start()
+        Ui.Run(Sub()
+                   Ui.Click(Ui.Window.zuogw)
+                   Ui.Click(Ui.Window.Label63)
+                   Ui.Click(Ui.Window.zuowenti)
+               End Sub)
+        Ui.WaitFor(Function() Opened().Contains("tencent://message/"), 20)
+        Assert.Contains(Module1.cgljie, Opened())
+        Assert.Contains("http://www.tool-site.example/ymqz", Opened())
+    End Sub
+
+    <Fact>
+    Public Sub J21_VideoTabNavigatesToTheVideoAddress()
+        Ui.Start()
+        ' This machine's WebBrowser has no engine to draw the page; the navigation is asked for.
+        Assert.Null(Ui.Run(Sub() Ui.Click(Ui.Window.zuoyuying)))
+        Assert.Equal(3, Ui.Get(Function() Ui.Window.tb1.SelectedIndex))
+        Assert.Matches("^http://.+gqymjc\.html$", denglvbufen.shipindizhi)
+    End Sub
+
+    <Fact>
+    Public Sub J23_WhoisServerAddressCheck()
+        Ui.Start()
+        Assert.Equal("127.0.0.1", Ui.Get(Function() Module1.zhuanIP("localhost")))
+        Ui.Run(Sub() Ui.Click(Ui.Window.Label39))
+        Assert.Equal(Module1.zhuanIP("whois.neulevel.biz"), Ui.LastMessage())
+    End Sub
+End Class
