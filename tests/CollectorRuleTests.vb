@@ -1,0 +1,56 @@
+Public Class CollectorRuleTests
+    Private Shared Function DataTxt() As String
+        Return IO.File.ReadAllText(IO.Path.Combine(Ui.WorkDir, "data.txt"))
+    End Function
+
+    <Fact>
+    Public Sub J17_RuleIsCheckedSavedEditedAndDeleted()
+        Ui.Fresh()
+        Dim w = Ui.Window
+        Ui.Run(Sub()
+                   w.TabControl1.SelectedIndex = 2
+                   Ui.Click(w.caijianb)
+                   w.caiji1.Text = "Sample list"
+                   w.caiji2.Text = "list.standin.test/list_*.html"
+                   w.caiji3.Text = "1"
+                   w.caiji4.Text = "3"
+                   Ui.Click(w.caijiane)
+               End Sub)
+        Assert.True(Ui.Get(Function() w.Panel4.Visible))
+        Assert.Equal("采集地址中带（通配符*号），请勾选多页采集，并输入第几页-到-第几页！", Ui.LastMessage())
+        Ui.Run(Sub()
+                   w.caijixz2.Checked = True
+                   Ui.Click(w.caijiane)
+               End Sub)
+        Assert.Equal("请输入采集开始部分（源码）", Ui.LastMessage())
+        Ui.Run(Sub()
+                   w.caiji5.Text = "<ul class=""ym"">"
+                   w.caiji6.Text = "</ul>"
+                   Ui.Click(w.caijiane)
+               End Sub)
+        Assert.Contains("[[|*|Sample list|*|http://list.standin.test/list_*.html|*|1|*|3|*|<ul class=""ym"">|*|</ul>|*||*||*|GBK2312|*|True|*|]]", DataTxt())
+        Assert.Contains("Sample list", Ui.Get(Function() w.caijilist.Items.Cast(Of String)().ToArray()))
+        ' Editing: the chosen rule fills the editor; saving under the same name updates it.
+        Ui.Run(Sub()
+                   Ui.Click(w.caijianb)
+                   w.caijilist.SelectedIndex = w.caijilist.Items.IndexOf("Sample list")
+                   Ui.Click(w.caijilist)
+                   Ui.Click(w.caijianc)
+               End Sub)
+        Assert.Equal({"http://list.standin.test/list_*.html", "3"}, Ui.Get(Function() {w.caiji2.Text, w.caiji4.Text}))
+        Ui.Run(Sub()
+                   w.caiji4.Text = "2"
+                   Ui.Click(w.caijiane)
+               End Sub)
+        Assert.Equal("已经存在！是否更新本条数据？", Ui.LastMessage())
+        Assert.Contains("|*|Sample list|*|http://list.standin.test/list_*.html|*|1|*|2|*|", DataTxt())
+        Assert.DoesNotContain("|*|1|*|3|*|", DataTxt())
+        Ui.Run(Sub()
+                   w.caijilist.SelectedIndex = w.caijilist.Items.IndexOf("Sample list")
+                   Ui.Click(w.caijiand)
+               End Sub)
+        Assert.Equal("是否确定本条数据？", Ui.LastMessage())
+        Assert.DoesNotContain("Sample list", DataTxt())
+        Assert.DoesNotContain("Sample list", Ui.Get(Function() w.caijilist.Items.Cast(Of String)().ToArray()))
+    End Sub
+End Class
