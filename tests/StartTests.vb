@@ -4,9 +4,19 @@ Public Class StartTests
     End Function
 
     <Fact>
-    Public Sub J1_StartSignsInTakesAddressesAndEnablesQuery()
+    Public Sub J1_StartWritesDataTxtSignsInAndEnablesQuery()
         Ui.Start()
         Assert.True(Ui.Get(Function() Ui.Window.kaishian.Enabled))
+        Assert.Contains("[会员][][][][会员]", DataTxt())
+        ' The start-up again, with an incomplete data.txt: it is written anew from the template.
+        IO.File.WriteAllText(IO.Path.Combine(Ui.WorkDir, "data.txt"), "[会员][]a@b.example[]pw[][会员]")
+        Ui.Run(Sub()
+                   Ui.Window.kaishian.Enabled = False
+                   Ui.Window.Label36.Text = ""
+                   Ui.Window.Timer6.Enabled = True
+               End Sub)
+        Ui.WaitFor(Function() Ui.Window.kaishian.Enabled)
+        Assert.Contains("[采集规则]", DataTxt())
         Assert.Contains("[会员][][][][会员]", DataTxt())
         ' The automatic sign-in with the test account is refused, with the program's own texts.
         Assert.Equal("登陆失败！账号或者密码错误", Ui.Get(Function() Ui.Window.Label36.Text))
@@ -17,18 +27,5 @@ Public Class StartTests
         Assert.StartsWith("http://", Module1.namej)
         Assert.EndsWith("update.exe", denglvbufen.gengxindizhi)
         Assert.StartsWith("http://", denglvbufen.beiandizhi)
-    End Sub
-
-    <Fact>
-    Public Sub J1_IncompleteDataTxtIsWrittenAgainAtStart()
-        Ui.Start()
-        IO.File.WriteAllText(IO.Path.Combine(Ui.WorkDir, "data.txt"), "[会员][]a@b.example[]pw[][会员]")
-        Ui.Run(Sub()
-                   Ui.Window.kaishian.Enabled = False
-                   Ui.Window.Timer6.Enabled = True
-               End Sub)
-        Ui.WaitFor(Function() Ui.Window.kaishian.Enabled)
-        Assert.Contains("[采集规则]", DataTxt())
-        Assert.Contains("[会员][][][][会员]", DataTxt())
     End Sub
 End Class

@@ -49,6 +49,7 @@ Public Module Ui
                 Window.ListView1.Items.Clear()
                 Window.ListView2.Items.Clear()
                 Window.kaishian.Text = "开 始 查 询"
+                Window.tb1.SelectedIndex = 0
             End Sub)
         Answers.Clear()
         SyncLock Messages
