@@ -1,8 +1,4 @@
 Public Class CollectorRuleTests
-    Private Shared Function DataTxt() As String
-        Return IO.File.ReadAllText(IO.Path.Combine(Ui.WorkDir, "data.txt"))
-    End Function
-
     <Fact>
     Public Sub J17_RuleIsCheckedSavedEditedAndDeleted()
         Ui.Fresh()
@@ -28,7 +24,7 @@ Public Class CollectorRuleTests
                    w.caiji6.Text = "</ul>"
                    Ui.Click(w.caijiane)
                End Sub)
-        Assert.Contains("[[|*|Sample list|*|http://list.standin.test/list_*.html|*|1|*|3|*|<ul class=""ym"">|*|</ul>|*||*||*|GBK2312|*|True|*|]]", DataTxt())
+        Assert.Contains("[[|*|Sample list|*|http://list.standin.test/list_*.html|*|1|*|3|*|<ul class=""ym"">|*|</ul>|*||*||*|GBK2312|*|True|*|]]", Ui.DataTxt())
         Assert.Contains("Sample list", Ui.Get(Function() w.caijilist.Items.Cast(Of String)().ToArray()))
         ' Editing: the chosen rule fills the editor; saving under the same name updates it.
         Ui.Run(Sub()
@@ -43,14 +39,14 @@ Public Class CollectorRuleTests
                    Ui.Click(w.caijiane)
                End Sub)
         Assert.Equal("已经存在！是否更新本条数据？", Ui.LastMessage())
-        Assert.Contains("|*|Sample list|*|http://list.standin.test/list_*.html|*|1|*|2|*|", DataTxt())
-        Assert.DoesNotContain("|*|1|*|3|*|", DataTxt())
+        Assert.Contains("|*|Sample list|*|http://list.standin.test/list_*.html|*|1|*|2|*|", Ui.DataTxt())
+        Assert.DoesNotContain("|*|1|*|3|*|", Ui.DataTxt())
         Ui.Run(Sub()
                    w.caijilist.SelectedIndex = w.caijilist.Items.IndexOf("Sample list")
                    Ui.Click(w.caijiand)
                End Sub)
         Assert.Equal("是否确定本条数据？", Ui.LastMessage())
-        Assert.DoesNotContain("Sample list", DataTxt())
+        Assert.DoesNotContain("Sample list", Ui.DataTxt())
         Assert.DoesNotContain("Sample list", Ui.Get(Function() w.caijilist.Items.Cast(Of String)().ToArray()))
     End Sub
 End Class

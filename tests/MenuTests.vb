@@ -1,8 +1,4 @@
 Public Class MenuTests
-    Private Shared Function DataTxt() As String
-        Return IO.File.ReadAllText(IO.Path.Combine(Ui.WorkDir, "data.txt"))
-    End Function
-
     <Fact>
     Public Sub J13_CopyAndFavourites()
         Ui.Fresh()
@@ -32,7 +28,7 @@ Public Class MenuTests
         Ui.Answers.Enqueue("www.newreg.example")
         Ui.Run(Sub() Ui.Click(Ui.Window.tianjia))
         Assert.Equal("恭喜，保存成功！", Ui.LastMessage())
-        Assert.Contains("[注册][]http://www.newreg.example[]", DataTxt())
+        Assert.Contains("[注册][]http://www.newreg.example[]", Ui.DataTxt())
         Assert.Equal("http://www.newreg.example", Ui.Get(Function() Ui.Window.zc1.Text))
         Ui.Answers.Enqueue("www.newreg.example")
         Ui.Run(Sub() Ui.Click(Ui.Window.tianjia))
@@ -41,7 +37,7 @@ Public Class MenuTests
         Ui.Answers.Enqueue("www.newreg.example")
         Ui.Run(Sub() Ui.Click(Ui.Window.schu))
         Assert.Equal("恭喜，删除成功！", Ui.LastMessage())
-        Assert.DoesNotContain("newreg", DataTxt())
+        Assert.DoesNotContain("newreg", Ui.DataTxt())
         Ui.Answers.Enqueue("http://www.never-added.example")
         Ui.Run(Sub() Ui.Click(Ui.Window.schu))
         Assert.Equal("网址不存在 请重新输入！", Ui.LastMessage())

@@ -1,13 +1,9 @@
 Public Class StartTests
-    Private Shared Function DataTxt() As String
-        Return IO.File.ReadAllText(IO.Path.Combine(Ui.WorkDir, "data.txt"))
-    End Function
-
     <Fact>
     Public Sub J1_StartWritesDataTxtSignsInAndEnablesQuery()
         Ui.Start()
         Assert.True(Ui.Get(Function() Ui.Window.kaishian.Enabled))
-        Assert.Contains("[会员][][][][会员]", DataTxt())
+        Assert.Contains("[会员][][][][会员]", Ui.DataTxt())
         ' The start-up again, with an incomplete data.txt: it is written anew from the template.
         IO.File.WriteAllText(IO.Path.Combine(Ui.WorkDir, "data.txt"), "[会员][]a@b.example[]pw[][会员]")
         Ui.Run(Sub()
@@ -16,8 +12,8 @@ Public Class StartTests
                    Ui.Window.Timer6.Enabled = True
                End Sub)
         Ui.WaitFor(Function() Ui.Window.kaishian.Enabled)
-        Assert.Contains("[采集规则]", DataTxt())
-        Assert.Contains("[会员][][][][会员]", DataTxt())
+        Assert.Contains("[采集规则]", Ui.DataTxt())
+        Assert.Contains("[会员][][][][会员]", Ui.DataTxt())
         ' The automatic sign-in with the test account is refused, with the program's own texts.
         Assert.Equal("登陆失败！账号或者密码错误", Ui.Get(Function() Ui.Window.Label36.Text))
         Assert.Equal("提示：请先免费注册/登陆会员", Ui.Get(Function() Ui.Window.Label44.Text))

@@ -130,6 +130,10 @@ Public Module Ui
         Loop
     End Sub
 
+    Public Function DataTxt() As String
+        Return IO.File.ReadAllText(IO.Path.Combine(WorkDir, "data.txt"))
+    End Function
+
     Public Function LastMessage() As String
         SyncLock Messages
             Return If(Messages.Count > 0, Messages(Messages.Count - 1), "")
