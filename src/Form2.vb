@@ -600,7 +600,7 @@ Public Class Form2
                 jkz(3) = dcxuan3
                 jkz(4) = dcxuan4
                 jkz(5) = dcxuan5
-                For i = 1 To 4
+                For i = 1 To 5
                     If jkz(i).Checked = True Then una += 1
                 Next
 
@@ -675,7 +675,7 @@ Public Class Form2
                             For i = 0 To ListView1.Items.Count - 1
                                 Dim listview_hh As New ListViewItem
                                 With listview_hh
-                                    .Text = ListView1.Items.Count + 1
+                                    .Text = Form1.ListView1.Items.Count + 1
                                     .SubItems.Add(Trim(ListView1.Items(i).SubItems(1).Text))
                                     .SubItems.Add(Trim(ListView1.Items(i).SubItems(2).Text))
                                     .SubItems.Add("..")

@@ -129,7 +129,7 @@ Module Server
         Dim header As String = "HTTP/1.1 " & answer.Status & " " & reason & vbCrLf &
             "Content-Type: " & answer.ContentType & vbCrLf &
             "Content-Length: " & answer.Body.Length & vbCrLf &
-            "Connection: close" & vbCrLf & vbCrLf
+            "Connection: close" & vbCrLf & "Proxy-Connection: close" & vbCrLf & vbCrLf
         Dim hb As Byte() = Encoding.ASCII.GetBytes(header)
         s.Write(hb, 0, hb.Length)
         If method <> "HEAD" Then s.Write(answer.Body, 0, answer.Body.Length)
