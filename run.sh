@@ -17,13 +17,27 @@ until grep -q "standin ready" "$top/standin.log"; do
     sleep 0.2
 done
 
-display() { if [ -n "$DISPLAY" ]; then "$@"; else xvfb-run -a -s "-screen 0 1280x800x24" "$@"; fi; }
+display=()
+[ -n "$DISPLAY" ] || display=(xvfb-run -a -s "-screen 0 1280x800x24")
 if [ "$1" = test ]; then
     packages=$(dotnet nuget locals global-packages --list | sed 's/^[^:]*: *//')
-    display mono "$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
+    rm -f "$top/tests/results.xml"
+    # Mono now and then fails an assertion while the process exits, after the results are
+    # written: the results decide.
+    "${display[@]}" timeout -k 10 1800 mono "$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
         "$top/tests/bin/Debug/net48/WindowsApplication69.Tests.dll" -parallel none -noshadow \
-        -xml "$top/tests/results.xml" "${@:2}"
+        -xml "$top/tests/results.xml" "${@:2}" || true
+    python3 - "$top/tests/results.xml" <<'PY'
+import sys, xml.etree.ElementTree as ET
+try:
+    a = ET.parse(sys.argv[1]).getroot().find("assembly")
+    total, failed = int(a.get("total")), int(a.get("failed")) + int(a.get("errors", 0))
+except Exception:
+    total, failed = 0, 0
+print(f"{total - failed} passed, {failed} failed")
+sys.exit(1 if failed or total == 0 else 0)
+PY
 else
     mkdir -p "$top/run" && cd "$top/run"
-    display mono "$top/src/bin/Debug/net48/WindowsApplication69.exe"
+    "${display[@]}" mono "$top/src/bin/Debug/net48/WindowsApplication69.exe"
 fi
