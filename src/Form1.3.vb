@@ -10,7 +10,12 @@ Partial Public Class Form1
         Dim currentProcess As System.Diagnostics.Process _
             = System.Diagnostics.Process.GetCurrentProcess()
 
-        currentProcess.MinWorkingSet = New IntPtr(5)
+        ' Mono refuses this size (Win32Exception "Bad format"); trimming memory is not worth
+        ' stopping the query for.
+        Try
+            currentProcess.MinWorkingSet = New IntPtr(5)
+        Catch
+        End Try
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles kaishian.Click '开始查询键
