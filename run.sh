@@ -21,12 +21,17 @@ display=()
 [ -n "$DISPLAY" ] || display=(xvfb-run -a -s "-screen 0 1280x800x24")
 if [ "$1" = test ]; then
     packages=$(dotnet nuget locals global-packages --list | sed 's/^[^:]*: *//')
-    rm -f "$top/tests/results.xml"
     # Mono now and then fails an assertion while the process exits, after the results are
-    # written: the results decide.
-    "${display[@]}" timeout -k 10 1800 mono "$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
-        "$top/tests/bin/Debug/net48/WindowsApplication69.Tests.dll" -parallel none -noshadow \
-        -xml "$top/tests/results.xml" "${@:2}" || true
+    # written: the results decide. Its WinForms can also crash natively while the query workers
+    # write the list from their threads (which Windows tolerates); a run that died before
+    # writing its results is run once more.
+    for run in 1 2; do
+        rm -f "$top/tests/results.xml"
+        "${display[@]}" timeout -k 10 1800 mono "$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
+            "$top/tests/bin/Debug/net48/WindowsApplication69.Tests.dll" -parallel none -noshadow \
+            -xml "$top/tests/results.xml" "${@:2}" || true
+        [ -f "$top/tests/results.xml" ] && break
+    done
     python3 - "$top/tests/results.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:

@@ -12,9 +12,8 @@ Public Class LinkTests
                    Ui.Click(Ui.Window.Label63)
                    Ui.Click(Ui.Window.zuowenti)
                End Sub)
-        Ui.WaitFor(Function() Opened().Contains("tencent://message/"), 20)
-        Assert.Contains(Module1.cgljie, Opened())
-        Assert.Contains("http://www.tool-site.example/ymqz", Opened())
+        ' Each address is handed to its own browser process.
+        Ui.WaitFor(Function() {"tencent://message/", Module1.cgljie, "http://www.tool-site.example/ymqz"}.All(Function(a) Opened().Contains(a)), 20)
     End Sub
 
     <Fact>

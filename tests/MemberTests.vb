@@ -66,8 +66,7 @@ Public Class MemberTests
                    Ui.Click(Ui.Window.zhifudianji)
                    Ui.Click(Ui.Window.shoudongkaitong)
                End Sub)
-        Ui.WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllText(log).Contains("uin=100000001"), 20)
-        Assert.Contains(Module1.cgljie & "/cgrj/rjht/guoqiyuming/gqym.asp?hym=me%40mail.example", IO.File.ReadAllText(log))
+        Ui.WaitFor(Function() IO.File.Exists(log) AndAlso {"uin=100000001", Module1.cgljie & "/cgrj/rjht/guoqiyuming/gqym.asp?hym=me%40mail.example"}.All(Function(a) IO.File.ReadAllText(log).Contains(a)), 20)
         ' The downline list shows on hover, from the sign-in reply's records.
         Module1.xiaxianqk = "a@mail.example|||2026-01-02|||True**b@mail.example|||2026-03-04|||False"
         Dim hover = GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
