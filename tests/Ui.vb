@@ -94,8 +94,6 @@ Public Module Ui
     Public Function Run(ByVal stap As Action) As Exception
         Start()
         Dim fout As Exception = Nothing
-        ' Without the caller's context, so My.Forms in the step is the UI thread's own.
-        Dim flow = ExecutionContext.SuppressFlow()
         Window.Invoke(Sub()
                           Try
                               stap()
@@ -103,7 +101,6 @@ Public Module Ui
                               fout = ex
                           End Try
                       End Sub)
-        flow.Undo()
         Return fout
     End Function
 
