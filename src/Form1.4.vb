@@ -139,9 +139,9 @@ tz:
         Dim maxThreadCount As Integer = 15   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'
         Dim adrb(maxThreadCount) As ymzhuce    ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
         Dim thr(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
-        ' Slots 11 and 12 start the .cn/.org/.info chain (cnkaishi, then cnkz, whose arrays hold
-        ' them) at row xzzz; slots 0 to 10 of the loop below start the kz chain.
-        For z = 11 To 12
+        ' Slot 11 starts the one .cn/.org/.info chain (cnkaishi, then cnkz) at row xzzz; slots 0
+        ' to 10 of the loop below start the kz chain.
+        For z = 11 To 11
             adrb(z) = New ymzhuce
 
             adrb(z).domain = (Replace(Me.ListView1.Items(xzzz).SubItems(1).Text, "www.", "", 1, -1)) & "|" & z & "|" & xzzz

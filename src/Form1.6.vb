@@ -130,7 +130,7 @@ Partial Public Class Form1
             End If
 
             lw = InStr(Me.TxtFile1.Text, vbNewLine)
-            qyuming = Split(yuming, vbNewLine)
+            qyuming = Split(Replace(yuming, vbCrLf, vbLf), vbLf)
             Dim qm, yi As Integer
             For qm = 0 To UBound(qyuming)
                 If InStr(qyuming(qm), ".") > 0 Then

@@ -225,7 +225,6 @@ Partial Public Class Form1
                     Shell("rundll32 url.dll FileProtocolHandler http://www.baidu.com/s?wd=site%3A" & ListView1.Items.Item(ListView1.FocusedItem.Index).SubItems.Item(1).Text) '调用默认浏览器
                 Case "xialbdfl"
                     Shell("rundll32 url.dll FileProtocolHandler http://www.baidu.com/s?wd=%22" & ListView1.Items.Item(ListView1.FocusedItem.Index).SubItems.Item(1).Text & "%22&ie=utf-8&rn=10") '调用默认浏览器
-                Case "zsgsc"
                 Case "sccitiao"
                     xialasc.PerformClick()
                 Case "ckshouc"

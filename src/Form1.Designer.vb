@@ -1990,6 +1990,7 @@ Partial Class Form1
         '
         'Panel11
         '
+        Me.Panel11.AutoScroll = True
         Me.Panel11.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel11.Location = New System.Drawing.Point(0, 0)
         Me.Panel11.Name = "Panel11"

@@ -32,7 +32,7 @@ Public Class Form2
     End Sub
     Private Sub xieru(zhi)
         ListView1.Items.Clear()
-        Dim cx() = Split(zhi, vbCrLf)
+        Dim cx() = Split(Replace(zhi, vbCrLf, vbLf), vbLf)
 
         For i = 0 To UBound(cx)
             If InStr(cx(i), ".") Then

@@ -177,38 +177,38 @@ Module Module1
     End Sub
 
     Public Function comyuzonga()
-        ' A list is merged into syrq only when it holds 2 or more items. The merge order is com,
+        ' A list is merged into syrq when it holds any item. The merge order is com,
         ' net, org, co, cc, info, biz, cn, com.cn.
-        If (Form1.comrq.Items.Count > 1) Then
+        If (Form1.comrq.Items.Count > 0) Then
             Form1.syrq.Items.AddRange(Form1.comrq.Items)
         End If
 
-        If (Form1.netrq.Items.Count > 1) Then
+        If (Form1.netrq.Items.Count > 0) Then
             Form1.syrq.Items.AddRange(Form1.netrq.Items)
         End If
 
-        If (Form1.orgrq.Items.Count > 1) Then
+        If (Form1.orgrq.Items.Count > 0) Then
             Form1.syrq.Items.AddRange(Form1.orgrq.Items)
         End If
 
-        If (Form1.corq.Items.Count > 1) Then
+        If (Form1.corq.Items.Count > 0) Then
             Form1.syrq.Items.AddRange(Form1.corq.Items)
         End If
-        If (Form1.ccrq.Items.Count > 1) Then
+        If (Form1.ccrq.Items.Count > 0) Then
             Form1.syrq.Items.AddRange(Form1.ccrq.Items)
         End If
 
-        If (Form1.inforq.Items.Count > 1) Then
+        If (Form1.inforq.Items.Count > 0) Then
             Form1.syrq.Items.AddRange(Form1.inforq.Items)
         End If
 
-        If (Form1.bizrq.Items.Count > 1) Then
+        If (Form1.bizrq.Items.Count > 0) Then
             Form1.syrq.Items.AddRange(Form1.bizrq.Items)
         End If
-        If (Form1.cnrq.Items.Count > 1) Then
+        If (Form1.cnrq.Items.Count > 0) Then
             Form1.syrq.Items.AddRange(Form1.cnrq.Items)
         End If
-        If (Form1.comcnrq.Items.Count > 1) Then
+        If (Form1.comcnrq.Items.Count > 0) Then
             Form1.syrq.Items.AddRange(Form1.comcnrq.Items)
         End If
         Return ""

@@ -269,7 +269,7 @@ Module denglvbufen
         Else
             jgcd.Label44.Text = ""
         End If
-        rjgengxin()
+        rjgengxin(jgcd)
         jgcd.kaishian.Enabled = True
 
 
@@ -307,7 +307,7 @@ Module denglvbufen
         Form1.Timer3.Enabled = False
 
     End Sub
-    Function rjgengxin()
+    Function rjgengxin(ByVal jgcd As Form1)
         Try
 
             Dim geng, gengx(), gengdz(), caiji() As String
@@ -354,11 +354,11 @@ Module denglvbufen
 
                         Else
 
-                            Form1.Panel10.Width = Form1.Panel10.Width + 220
+                            jgcd.Panel10.Width = jgcd.Panel10.Width + 220
 
                         End If
                     Else
-                        Form1.Panel10.Width = Form1.Panel10.Width + 220
+                        jgcd.Panel10.Width = jgcd.Panel10.Width + 220
 
                     End If
                 End If

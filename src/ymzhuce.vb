@@ -358,7 +358,7 @@ Public Class ymzhuce
                 ' The first 50 characters include the 6-character "\r\n[]\r\n" prefix, so only
                 ' about 44 characters of the reply are checked for ".cn".
                 If InStr(Mid(queryTxt2, 1, 50), ".cn") Then
-                    result = result - 29 & "天"
+                    result = result - 29
                 End If
 
                 If Val(result) < 10 Then

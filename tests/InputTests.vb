@@ -2,7 +2,11 @@ Public Class InputTests
     <Fact>
     Public Sub J3_TypedDomainsAreListedAndWrongInputRefused()
         Ui.Fresh()
-        Ui.AddDomains("abc.com", " hello.net", "nodot")
+        ' Enter in a multi-line box on Mono ends a line with LF alone.
+        Ui.Run(Sub()
+                   Ui.Window.TxtFile1.Text = "abc.com" & vbCrLf & " hello.net" & vbLf & "nodot"
+                   Ui.Click(Ui.Window.Button6)
+               End Sub)
         Assert.Equal({"abc.com", " hello.net"}, Ui.Column(1))
         Assert.Equal({"3", "5"}, Ui.Column(2))
         Ui.AddDomains("abc")

@@ -32,6 +32,9 @@ Public Class NameTests
         Assert.Equal({"abc.com", "abcd.com", "ab-c.com"}, Ui.Column(1))
         Choose("横杠 4位", "全部后缀", "")
         Assert.Equal({"ab-c.com"}, Ui.Column(1))
+        ' A suffix with a single name in the day's list is among all suffixes too.
+        Choose("字母 3位", "全部后缀", "")
+        Assert.Equal({"abc.com", "xyz.net"}, Ui.Column(1))
     End Sub
 
     <Fact>

@@ -20,7 +20,7 @@ Public Class PinyinToolTests
 
     Private Shared Sub Query(ByVal t As Form2, ByVal ParamArray names() As String)
         Ui.Run(Sub()
-                   t.TxtFile1.Text = String.Join(vbCrLf, names)
+                   t.TxtFile1.Text = String.Join(vbLf, names)
                    Ui.Click(t.Button2)
                End Sub)
     End Sub

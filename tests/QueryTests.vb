@@ -73,16 +73,18 @@ Public Class QueryTests
 
     <Fact>
     Public Sub J9_RegistrationByWhois()
-        ' .com/.net go through kz, .cn/.org through cnkz (4 s a row).
-        Query("7", "meishi.com", "dianzi88.com", "qwzxk.com", "nothere77.net", "9527.cn", "kkmm.cn", "kaixin.org")
-        Assert.Equal({"已在（GoDaddy）注册", "已在（GoDaddy）注册", "可注册", "可注册", "已在（易名中国）注册", "可注册", "已在（中国万网）注册"}, Results(8, 5000))
-        Assert.Equal({"14年290天", "10年0天", "0天", "0天", "8年80天", "0天", "9年15天"}, Ui.Column(9))
+        ' .com/.net go through kz, .cn/.org through cnkz (4 s a row); every row is answered.
+        Query("7", "meishi.com", "dianzi88.com", "qwzxk.com", "nothere77.net", "9527.cn", "kkmm.cn", "kaixin.org", "zhongguo88.cn", "zzqq.org")
+        Assert.Equal({"已在（GoDaddy）注册", "已在（GoDaddy）注册", "可注册", "可注册", "已在（易名中国）注册", "可注册", "已在（中国万网）注册", "已在（中国万网）注册", "可注册"}, Results(8, 5000))
+        Assert.Equal({"14年290天", "10年0天", "0天", "0天", "8年80天", "0天", "9年15天", "8年180天", "0天"}, Ui.Column(9))
         Dim left = Ui.Column(10)
         Assert.StartsWith("474天", left(0))
         ' Ten days or less to go leaves the countdown as it was.
-        Assert.Equal({"..", "0天", "0天", "..", "0天", ".."}, left.Skip(1).ToArray())
+        Assert.Equal({"..", "0天", "0天", "..", "0天", ".."}, left.Skip(1).Take(6).ToArray())
+        ' A .cn name's time left is 29 days shorter.
+        Assert.Matches("^195天\d+时", left(7))
         Dim red = Ui.Get(Function() Ui.Window.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(8).ForeColor = Color.Red And i.SubItems(9).ForeColor = Color.Red).ToArray())
-        Assert.Equal({False, False, True, True, False, True, False}, red)
+        Assert.Equal({False, False, True, True, False, True, False, False, True}, red)
     End Sub
 
     <Fact>
@@ -113,8 +115,9 @@ Public Class QueryTests
               "xinwen123.com", "hotelx.com", "meishi.com", "shouji.net")
         ' Timer5 (xxzzz) ends the query once every check is past row ten, and offers the upgrade.
         Ui.WaitFor(Function() Ui.Messages.Contains("临时会员限制，请升级会员！谢谢！"), 60)
+        ' Yes, once the box has closed, opens the members page.
+        Ui.WaitFor(Function() Ui.Window.tb1.SelectedIndex = 2, 10)
         Assert.Equal(Idle, Ui.Get(Function() Ui.Window.kaishian.Text))
-        Assert.Equal(2, Ui.Get(Function() Ui.Window.tb1.SelectedIndex))
         Threading.Thread.Sleep(2000)
         ' Every check got through the first ten rows; PageRank, the one that goes row by row,
         ' stopped soon after them.
