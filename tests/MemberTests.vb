@@ -94,12 +94,8 @@ Public Class MemberTests
         Dim update As String = IO.Path.Combine(Ui.WorkDir, "update.exe")
         IO.File.Delete(update)
         ' The start-up again: its automatic sign-in runs the update check on its own thread.
-        Ui.Run(Sub()
-                   Ui.Window.Panel10.Width = 5
-                   Ui.Window.kaishian.Enabled = False
-                   Ui.Window.Timer6.Enabled = True
-               End Sub)
-        Ui.WaitFor(Function() Ui.Window.kaishian.Enabled)
+        Ui.Run(Sub() Ui.Window.Panel10.Width = 5)
+        Ui.StartAgain()
         Assert.Equal(225, Ui.Get(Function() Ui.Window.Panel10.Width))
         Ui.Answers.Enqueue(DialogResult.No)
         Ui.Run(Sub() Ui.Click(Ui.Window.labegengxin))

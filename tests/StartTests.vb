@@ -6,12 +6,8 @@ Public Class StartTests
         Assert.Contains("[会员][][][][会员]", Ui.DataTxt())
         ' The start-up again, with an incomplete data.txt: it is written anew from the template.
         IO.File.WriteAllText(IO.Path.Combine(Ui.WorkDir, "data.txt"), "[会员][]a@b.example[]pw[][会员]")
-        Ui.Run(Sub()
-                   Ui.Window.kaishian.Enabled = False
-                   Ui.Window.Label36.Text = ""
-                   Ui.Window.Timer6.Enabled = True
-               End Sub)
-        Ui.WaitFor(Function() Ui.Window.kaishian.Enabled)
+        Ui.Run(Sub() Ui.Window.Label36.Text = "")
+        Ui.StartAgain()
         Assert.Contains("[采集规则]", Ui.DataTxt())
         Assert.Contains("[会员][][][][会员]", Ui.DataTxt())
         ' The automatic sign-in with the test account is refused, with the program's own texts.

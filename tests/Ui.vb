@@ -42,6 +42,15 @@ Public Module Ui
         WaitFor(Function() Window.kaishian.Enabled)
     End Sub
 
+    ''' <summary>Runs the start-up again (Timer6) and waits for it to enable the query button.</summary>
+    Public Sub StartAgain()
+        Run(Sub()
+                Window.kaishian.Enabled = False
+                Window.Timer6.Enabled = True
+            End Sub)
+        WaitFor(Function() Window.kaishian.Enabled)
+    End Sub
+
     ''' <summary>Empties the result lists and what earlier steps left, as a new query would.</summary>
     Public Sub Fresh()
         Start()
