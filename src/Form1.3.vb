@@ -18,6 +18,14 @@ Partial Public Class Form1
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs a step on the window's own thread: the query workers write the result list and the
+    ''' captions through it, as a control may only be changed on the thread that made it.
+    ''' </summary>
+    Public Sub zhuxian(ByVal bu As MethodInvoker)
+        If InvokeRequired Then Invoke(bu) Else bu()
+    End Sub
+
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles kaishian.Click '开始查询键
         ' An empty list returns here, so the batch starters never see a count of zero.
         If ListView1.Items.Count < 1 Then Exit Sub
@@ -72,7 +80,7 @@ Partial Public Class Form1
         ' All five counters must reach the last row, plus either cxshu or count. Only then does
         ' the button go back to its start caption.
         If bdzsflshu >= ListView1.Items.Count - 1 And baidushu >= ListView1.Items.Count - 1 And beianshu >= ListView1.Items.Count - 1 And prshu >= ListView1.Items.Count - 1 And quanzshu >= ListView1.Items.Count - 1 Then
-            If cxshu >= ListView1.Items.Count - 1 Or count >= ListView1.Items.Count - 1 Then kaishian.Text = "开 始 查 询"
+            If cxshu >= ListView1.Items.Count - 1 Or count >= ListView1.Items.Count - 1 Then zhuxian(Sub() kaishian.Text = "开 始 查 询")
         End If
 
     End Sub
@@ -125,7 +133,7 @@ Partial Public Class Form1
             End With
         Catch ex As Exception
             Dim b1(10) As Thread
-            b1(xxcdv).Abort()
+            b1(xxcdv)?.Abort()
         End Try
     End Sub
 
@@ -167,7 +175,7 @@ Partial Public Class Form1
             ' only "0" and never matches.
             If InStr(Strings.Right(i, 3), "200") Or InStr(Strings.Right(i, 3), "400") Or InStr(Strings.Right(i, 3), "600") Or InStr(Strings.Right(i, 3), "800") Or InStr(Strings.Right(i, 3), "000") Then ae = 1 Else ae = 0
             If ae = 1 Then
-                ListView1.Items(i).SubItems(4).Text = "暂停15秒"
+                zhuxian(Sub() ListView1.Items(i).SubItems(4).Text = "暂停15秒")
                 Thread.Sleep(30000)
                 ae = 0
             End If
@@ -184,7 +192,7 @@ Partial Public Class Form1
             End With
         Catch ex As Exception
             Dim b1(10) As Thread
-            b1(xxcdc).Abort()
+            b1(xxcdc)?.Abort()
         End Try
     End Sub
 

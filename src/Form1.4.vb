@@ -21,7 +21,7 @@ Partial Public Class Form1
                 ad = 1
             End If
             If ad = 1 Then
-                ListView1.Items(y).SubItems(3).Text = "暂停15秒"
+                zhuxian(Sub() ListView1.Items(y).SubItems(3).Text = "暂停15秒")
                 ' This sleeps the calling thread for 30,000 ms before the worker for this row is
                 ' started.
                 Thread.Sleep(30000)
@@ -37,7 +37,7 @@ Partial Public Class Form1
                 thr(xxcd).Abort()
             End If
         Catch
-            thr(xxcd).Abort()
+            thr(xxcd)?.Abort()
         End Try
         Exit Sub
 ' Every early exit comes here: pause ticked or the row cursor past the last row.
@@ -84,7 +84,7 @@ tz:
                 thr(xxc).Abort()
             End If
         Catch
-            thr(xxc).Abort()
+            thr(xxc)?.Abort()
         End Try
         Exit Sub
 tz:
@@ -125,7 +125,7 @@ tz:
                 thr(xxc).Abort()
             End If
         Catch
-            thr(xxc).Abort()
+            thr(xxc)?.Abort()
         End Try
         Exit Sub
 tz:
@@ -200,7 +200,7 @@ tz:
                 End If
                 ' Column 8 is the registration-status column; it shows this text until the worker
                 ' writes its result.
-                ListView1.Items(y).SubItems(8).Text = "准备查询"
+                zhuxian(Sub() ListView1.Items(y).SubItems(8).Text = "准备查询")
                 adrb(xxc) = New ymzhuce
                 adrb(xxc).domain = (Replace(ListView1.Items(y).SubItems(1).Text, "www.", "", 1, -1)) & "|" & xxc & "|" & y
                 Thread.Sleep(1000)
@@ -244,7 +244,7 @@ tz:
                     cxshu = cxshu + 1
                     Continue Do
                 End If
-                ListView1.Items(y).SubItems(8).Text = "准备查询"
+                zhuxian(Sub() ListView1.Items(y).SubItems(8).Text = "准备查询")
                 adrb(xxc) = New ymzhuce
                 adrb(xxc).domain = (Replace(ListView1.Items(y).SubItems(1).Text, "www.", "", 1, -1)) & "|" & xxc & "|" & y
                 ' These rows wait 4000 ms before each start, against 1000 ms in kz.
@@ -255,7 +255,7 @@ tz:
                     thr(xxc).Abort()
                 End If
             Catch
-                thr(xxc).Abort()
+                thr(xxc)?.Abort()
 
             End Try
             Exit Do
@@ -295,8 +295,8 @@ tz:
     End Sub
     Private Sub Whois_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Timer3.Enabled = True
-        ' Worker threads are started with the form as their argument and write ListView cells
-        ' directly; with this check off, WinForms does not throw on those cross-thread writes.
+        ' Worker threads are started with the form as their argument; they write the list
+        ' through zhuxian, and with this check off they may still read its cells directly.
         Form1.CheckForIllegalCrossThreadCalls = False
         With ListView1
             .Clear()

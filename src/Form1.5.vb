@@ -140,7 +140,7 @@ Partial Public Class Form1
                 If tj = 1 Then
 
 
-                    If InStr(zongyymm, dd(i)) <> 0 Then
+                    If InStr(vbCrLf & zongyymm, vbCrLf & dd(i) & vbCrLf) <> 0 Then
                         '如果总域名里面已经有了，说明已经采集过了，采集域名的末尾加入查询！
                         Continue For
 
@@ -180,7 +180,7 @@ Partial Public Class Form1
                     End If
 textyms:
 
-                    zongyymm = zongyymm + dd(i)
+                    zongyymm = zongyymm + dd(i) + vbCrLf
                 End If
 
 
@@ -261,11 +261,12 @@ xiayige:
 #Region "下载更新"
 
     Private Sub myWebclient_DownloadProgressChanged(ByVal sender As System.Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles myWebclient.DownloadProgressChanged
+        ' A reply without a length gives TotalBytesToReceive -1; the bytes so far stand in for it.
         If xiazaizhi = 0 Then
-            Me.ProgressBar1.Maximum = e.TotalBytesToReceive
+            Me.ProgressBar1.Maximum = Math.Max(e.TotalBytesToReceive, e.BytesReceived)
             Me.ProgressBar1.Value = e.BytesReceived
         ElseIf xiazaizhi = 1 Then
-            Me.ProgressBar2.Maximum = e.TotalBytesToReceive
+            Me.ProgressBar2.Maximum = Math.Max(e.TotalBytesToReceive, e.BytesReceived)
             Me.ProgressBar2.Value = e.BytesReceived
         End If
         ReceiveBytes = e.BytesReceived

@@ -220,7 +220,8 @@ Partial Public Class Form1
                 Case "域名年龄大于"
                     Dim yuanl As Integer = 0
                     ' Age is converted to days. For example, "3年20天" gives 3*365 = 1095. The 年 is
-                    ' then turned into 天, so the split yields "20", for 1115 in total.
+                    ' then turned into 天, so the piece before the last 天 is "20", for 1115 in
+                    ' total; "20天" alone gives 20.
                     If InStr(ListView2.Items(y).SubItems(9).Text, "年") Then
                         Dim li() As String = Split(ListView2.Items(y).SubItems(9).Text, "年")
                         yuanl = Val(li(0) * 365)
@@ -229,7 +230,7 @@ Partial Public Class Form1
                         Dim l, l2() As String
                         l = Replace(ListView2.Items(y).SubItems(9).Text, "年", "天")
                         l2 = Split(l, "天")
-                        yuanl += Val(l2(1))
+                        yuanl += Val(l2(UBound(l2) - 1))
                     End If
                     If yuanl < Val(TextBox8.Text) Then Continue For
 

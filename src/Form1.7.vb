@@ -101,8 +101,8 @@ Partial Public Class Form1
                         ' The name only has one-second resolution, so a second click within the
                         ' same second is ignored rather than appending the same rows again to the
                         ' same file.
-                        If Format(Now, "yyyyMMddhhmmss") = fznrong11dz Then Exit Sub
-                        fznrong11dz = Format(Now, "yyyyMMddhhmmss")
+                        If Format(Now, "yyyyMMddHHmmss") = fznrong11dz Then Exit Sub
+                        fznrong11dz = Format(Now, "yyyyMMddHHmmss")
                         FileOpen(1, fznrong11dz + ".csv", OpenMode.Append)
                         For i11 As Integer = 0 To shuliang - 1
                             If tmp <> "" Then tmp = tmp + ControlChars.CrLf
@@ -237,14 +237,14 @@ Partial Public Class Form1
     ''' or from the server.
     ''' </summary>
     Private Sub caijibeianym(ByVal index As Integer)
-        ListView1.Items.Clear()
+        zhuxian(Sub() ListView1.Items.Clear())
         ' The month has no leading zero and the day always has two digits. shijian1 is set to the
         ' day after ke.
         Dim ke As String = Format(Now, "yyyyMdd")
         Dim ke1, ke2, wenjian As String
         Dim ke3 As String = "j-"
         If index = 0 Then
-            qk2.Checked = True
+            zhuxian(Sub() qk2.Checked = True)
             If InStr(jtsc1.Text, "今天") <> 0 Then
                 ke3 = "j-"
                 ke = Format(Now, "yyyyMdd")
@@ -275,7 +275,7 @@ Partial Public Class Form1
                 shijian1 = Format(Date.Now.AddDays(-1), "yyyy-M-dd")
             End If
         ElseIf index = 1 Then
-            qk1.Checked = True
+            zhuxian(Sub() qk1.Checked = True)
             If InStr(jtsc2.Text, "今天") <> 0 Then
                 ke3 = "j-"
                 ke = Format(Now, "yyyyMdd")

@@ -68,7 +68,7 @@ Partial Public Class Form1
                     Dim iiyyy() As String = Split(domai, "|---|")
                     ' Fields 0 to 5 are read below, so an accepted record must split into 6 or 7
                     ' fields.
-                    If UBound(iiyyy) <= 6 Then
+                    If UBound(iiyyy) >= 5 And UBound(iiyyy) <= 6 Then
                         ' Or here acts on the two InStr positions, so the test passes when field 1
                         ' holds either "|" or "备案".
                         If (InStr(iiyyy(1), "|") Or InStr(iiyyy(1), "备案")) <> 0 Then
@@ -254,9 +254,9 @@ Partial Public Class Form1
                     duqudata = Nothing
                     If Dir("shoucang.txt", vbNormal) <> "" Then
                         duqudata = duqutxt("shoucang.txt")
-                        ' This is a substring test, so "abc.com" counts as saved if "xabc.com" is
-                        ' in the file.
-                        If InStr(duqudata, Trim(ListView1.Items.Item(ListView1.SelectedIndices(0)).SubItems.Item(1).Text)) Then
+                        ' Every entry ends with a line end, so a whole line is matched: "xabc.com"
+                        ' in the file does not count as "abc.com".
+                        If InStr(vbNewLine & duqudata, vbNewLine & Trim(ListView1.Items.Item(ListView1.SelectedIndices(0)).SubItems.Item(1).Text) & vbNewLine) Then
                             MsgBox("域名在收藏中已经存在！")
                             Exit Sub
                         End If

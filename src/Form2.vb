@@ -6,6 +6,11 @@ Public Class Form2
     ''' </summary>
     Dim cxtz%
     ''' <summary>
+    ''' Run number, raised on each start. A thread ends once it is no longer its run's, so threads
+    ''' of a stopped run that wake after a restart do not go on beside the new ones.
+    ''' </summary>
+    Dim cxlun%
+    ''' <summary>
     ''' Side menu. TextBox1 is a 1-pixel-wide marker moved beside the chosen group box. TabControl1
     ''' sits at -15,-38 so its tab headers are hidden and these labels are the only way to switch
     ''' pages.
@@ -62,6 +67,18 @@ Public Class Form2
     End Sub
 
     ''' <summary>
+    ''' Runs a step of a query thread on the thread that made the list, where the controls live.
+    ''' </summary>
+    Private Sub zhuxian(ByVal bu As MethodInvoker)
+        If ListView1.InvokeRequired Then ListView1.Invoke(bu) Else bu()
+    End Sub
+
+    ''' <summary>Writes a query thread's result into a cell of the list, on the list's thread.</summary>
+    Private Sub xiejg(ByVal hang%, ByVal lie%, ByVal zhi$)
+        zhuxian(Sub() ListView1.Items(hang).SubItems(lie).Text = zhi)
+    End Sub
+
+    ''' <summary>
     ''' Worker for column 3, run on its own thread. It rotates services by row count: rows 0-999 use
     ''' baiducwc, 1000-1999 use cwc360, and 2000-2998 use sougoucwc. khsj then resets, so the third
     ''' service gets 999 rows per cycle.
@@ -73,10 +90,11 @@ Public Class Form2
         Dim cxjg$()
         ' tingz is the stop flag shared by all three threads and the stop button. It is read on
         ' every row.
-        While tingz.Checked = False
+        Dim lun% = cxlun
+        While tingz.Checked = False And lun = cxlun
             If cxtz > 2 Then
                 tingz.Checked = True
-                Button2.Text = "开始查询"
+                zhuxian(Sub() Button2.Text = "开始查询")
                 MsgBox(ci(14, "", ""))
             End If
 
@@ -85,15 +103,15 @@ Public Class Form2
             If ii <= ListView1.Items.Count - 1 Then
                 cxjg = Split(ListView1.Items(ii).SubItems(1).Text, ".")
                 If khsj < 1000 Then
-                    ListView1.Items(ii).SubItems(3).Text = guolv(lobdotcna(baiducwc & "/su?wd=" & cxjg(0) & "&p=3&cb=window.bdsug.sug&t=1326894280349", True), "bd")
+                    xiejg(ii, 3, guolv(lobdotcna(baiducwc & "/su?wd=" & cxjg(0) & "&p=3&cb=window.bdsug.sug&t=1326894280349", True), "bd"))
                     khsj += 1
                 Else
                     If khsj > 999 And khsj < 2000 Then
-                        ListView1.Items(ii).SubItems(3).Text = guolv(lobdotcna(cwc360 & "/suggest?callback=suggest_so&encodein=utf-8&encodeout=utf-8&format=json&fields=word,obdata&word=" & cxjg(0), False), "360")
+                        xiejg(ii, 3, guolv(lobdotcna(cwc360 & "/suggest?callback=suggest_so&encodein=utf-8&encodeout=utf-8&format=json&fields=word,obdata&word=" & cxjg(0), False), "360"))
                         khsj += 1
                     Else
                         If khsj > 1999 And khsj < 3000 Then
-                            ListView1.Items(ii).SubItems(3).Text = guolv(lobdotcna(sougoucwc & "/sugg/ajaj_json.jsp?key=" & cxjg(0) & "&type=web&pr=web&abtestid=0&ipn=false", True), "ss")
+                            xiejg(ii, 3, guolv(lobdotcna(sougoucwc & "/sugg/ajaj_json.jsp?key=" & cxjg(0) & "&type=web&pr=web&abtestid=0&ipn=false", True), "ss"))
                             khsj += 1
                             If khsj >= 2999 Then khsj = 0
                         End If
@@ -103,7 +121,7 @@ Public Class Form2
                 ' Rows are processed in order, so once the last row's three columns no longer hold
                 ' "." every thread has finished. Unchecked categories have their "." blanked at
                 ' start so this check does not wait on them.
-                If ListView1.Items(ListView1.Items.Count - 1).SubItems(3).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(4).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(5).Text <> "." Then Button2.Text = "开始查询"
+                If ListView1.Items(ListView1.Items.Count - 1).SubItems(3).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(4).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(5).Text <> "." Then zhuxian(Sub() Button2.Text = "开始查询")
                 ii = 0
                 Exit While
             End If
@@ -112,7 +130,7 @@ Public Class Form2
             ' After row 10, if tongk() is not 3, the thread jumps to the end of the list and
             ' counts itself as stopped.
             If tongk() <> 3 And ii > 10 Then
-                cxtz += 1
+                Threading.Interlocked.Increment(cxtz)
                 ii = ListView1.Items.Count
             End If
         End While
@@ -123,25 +141,26 @@ Public Class Form2
     Sub cxx()
         Dim ii = 0
         Dim cxjg$()
-        While tingz.Checked = False
+        Dim lun% = cxlun
+        While tingz.Checked = False And lun = cxlun
             If cxtz > 2 Then
                 tingz.Checked = True
-                Button2.Text = "开始查询"
+                zhuxian(Sub() Button2.Text = "开始查询")
                 MsgBox(ci(14, "", ""))
             End If
 
             If ii <= ListView1.Items.Count - 1 Then
                 cxjg = Split(ListView1.Items(ii).SubItems(1).Text, ".")
-                ListView1.Items(ii).SubItems(4).Text = guolv(lobdotcna("http://cn.bing.com/AS/Suggestions?pt=Page.Home&qry=" & cxjg(0) & "&cp=5&cvid=299f009165244f9180da7751a0e9e9df", False), "by")
+                xiejg(ii, 4, guolv(lobdotcna("http://cn.bing.com/AS/Suggestions?pt=Page.Home&qry=" & cxjg(0) & "&cp=5&cvid=299f009165244f9180da7751a0e9e9df", False), "by"))
             Else
-                If ListView1.Items(ListView1.Items.Count - 1).SubItems(3).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(4).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(5).Text <> "." Then Button2.Text = "开始查询"
+                If ListView1.Items(ListView1.Items.Count - 1).SubItems(3).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(4).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(5).Text <> "." Then zhuxian(Sub() Button2.Text = "开始查询")
                 ii = 0
                 Exit While
 
             End If
             ii += 1
             If tongk() <> 3 And ii > 10 Then
-                cxtz += 1
+                Threading.Interlocked.Increment(cxtz)
                 ii = ListView1.Items.Count
             End If
         End While
@@ -154,10 +173,11 @@ Public Class Form2
         Dim khsj = 0
         Dim ii = 0
         Dim cxjg$()
-        While tingz.Checked = False
+        Dim lun% = cxlun
+        While tingz.Checked = False And lun = cxlun
             If cxtz > 2 Then
                 tingz.Checked = True
-                Button2.Text = "开始查询"
+                zhuxian(Sub() Button2.Text = "开始查询")
                 MsgBox(ci(14, "", ""))
             End If
 
@@ -165,11 +185,11 @@ Public Class Form2
                 cxjg = Split(ListView1.Items(ii).SubItems(1).Text, ".")
 
                 If khsj < 10 Then
-                    ListView1.Items(ii).SubItems(5).Text = guolv(lobdotcna("http://suggest.1688.com/bin/suggest?type=offer&industryFlag=&q=" & cxjg(0), True), "ali")
+                    xiejg(ii, 5, guolv(lobdotcna("http://suggest.1688.com/bin/suggest?type=offer&industryFlag=&q=" & cxjg(0), True), "ali"))
                     khsj += 1
                 Else
                     If khsj > 9 And khsj < 20 Then
-                        ListView1.Items(ii).SubItems(5).Text = guolv(lobdotcna("http://suggest.taobao.com/sug?code=utf-8&q=" & cxjg(0) & "&_ksTS=1398510796978_6057&callback=jsonp6058&k=1&area=c2c&bucketid=19", False), "tb")
+                        xiejg(ii, 5, guolv(lobdotcna("http://suggest.taobao.com/sug?code=utf-8&q=" & cxjg(0) & "&_ksTS=1398510796978_6057&callback=jsonp6058&k=1&area=c2c&bucketid=19", False), "tb"))
                         khsj += 1
                         If khsj >= 19 Then khsj = 0
                     End If
@@ -177,14 +197,14 @@ Public Class Form2
             Else
                 ' khsj is reset here so a restarted run begins again with the first service.
                 khsj = 0
-                If ListView1.Items(ListView1.Items.Count - 1).SubItems(3).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(4).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(5).Text <> "." Then Button2.Text = "开始查询"
+                If ListView1.Items(ListView1.Items.Count - 1).SubItems(3).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(4).Text <> "." And ListView1.Items(ListView1.Items.Count - 1).SubItems(5).Text <> "." Then zhuxian(Sub() Button2.Text = "开始查询")
                 Exit While
 
             End If
 
             ii += 1
             If tongk() <> 3 And ii > 10 Then
-                cxtz += 1
+                Threading.Interlocked.Increment(cxtz)
                 ii = ListView1.Items.Count
             End If
         End While
@@ -244,7 +264,7 @@ Public Class Form2
                                 guolv = guolv & "[" & cz3(i) & "]"
                             Next i
                         Else
-                            guolv = cz2(1)
+                            guolv = "[" & cz2(0) & "]"
                         End If
                     End If
                 Case "360"
@@ -273,7 +293,7 @@ Public Class Form2
                                 guolv = guolv & "[" & cz3(i) & "]"
                             Next i
                         Else
-                            guolv = cz2(1)
+                            guolv = "[" & cz2(0) & "]"
                         End If
                     End If
 
@@ -412,8 +432,8 @@ Public Class Form2
             .Columns.Add("短语", 200)
             .Columns.Add("商品词", 200)
         End With
-        ' Turns off the cross-thread check so the worker threads can write ListView1 cells and
-        ' Button2.Text directly.
+        ' Turns off the cross-thread check so the worker threads can read ListView1 cells
+        ' directly; they write them and Button2.Text through zhuxian.
         Control.CheckForIllegalCrossThreadCalls = False
     End Sub
 
@@ -431,6 +451,7 @@ Public Class Form2
                 If Button2.Text = "开始查询" Then
                     Button2.Text = "停止查询"
                     cxtz = 0
+                    cxlun += 1
                     tingz.Checked = False
                     If CheckBox1.Checked = True Then
                         Dim my1 As New System.Threading.Thread(AddressOf cx)
@@ -438,14 +459,14 @@ Public Class Form2
                     Else
                         ' An unchecked category counts as already stopped, so cxtz > 2 still means
                         ' all three threads are done.
-                        cxtz += 1
+                        Threading.Interlocked.Increment(cxtz)
                         If ListView1.Items(ListView1.Items.Count - 1).SubItems(3).Text = "." Then ListView1.Items(ListView1.Items.Count - 1).SubItems(3).Text = ""
                     End If
                     If CheckBox2.Checked = True Then
                         Dim my1 As New System.Threading.Thread(AddressOf cxx)
                         my1.Start()
                     Else
-                        cxtz += 1
+                        Threading.Interlocked.Increment(cxtz)
                         If ListView1.Items(ListView1.Items.Count - 1).SubItems(4).Text = "." Then ListView1.Items(ListView1.Items.Count - 1).SubItems(4).Text = ""
                     End If
 
@@ -453,7 +474,7 @@ Public Class Form2
                         Dim my1 As New System.Threading.Thread(AddressOf cxxx)
                         my1.Start()
                     Else
-                        cxtz += 1
+                        Threading.Interlocked.Increment(cxtz)
                         If ListView1.Items(ListView1.Items.Count - 1).SubItems(5).Text = "." Then ListView1.Items(ListView1.Items.Count - 1).SubItems(5).Text = ""
                     End If
 
@@ -579,6 +600,8 @@ Public Class Form2
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' sxuan clears ListView1, which the running threads index by row number.
+        If Button2.Text = "停止查询" Then MsgBox("请先停止查询！") : Exit Sub
         sxuan()
     End Sub
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click, Label9.Click
@@ -615,8 +638,8 @@ Public Class Form2
                 If InStr(ComboBox3.Text, "导出报表") Then
                     ' The CSV is named by the time to the second. A second export in the same
                     ' second returns early instead of appending to the same file.
-                    If Format(Now, "yyyyMMddhhmmss") = ytxt Then Exit Sub
-                    ytxt = Format(Now, "yyyyMMddhhmmss")
+                    If Format(Now, "yyyyMMddHHmmss") = ytxt Then Exit Sub
+                    ytxt = Format(Now, "yyyyMMddHHmmss")
                     FileOpen(1, ytxt & ".csv", OpenMode.Append)
                     For i = 0 To dya - 1
                         If lson <> "" Then lson = lson & vbCrLf

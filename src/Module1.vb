@@ -815,15 +815,15 @@ next1:
             Case 1
                 dantiaobaocun = "[[|*|" & Form1.caiji1.Text & "|*|" & Form1.caiji2.Text & "|*|" & Form1.caiji3.Text & "|*|" & Form1.caiji4.Text & "|*|" & Form1.caiji5.Text & "|*|" & Form1.caiji6.Text & "|*|" & Form1.caiji7.Text & "|*|" & Form1.caiji8.Text & "|*|" & Form1.caijixz1.Text & "|*|" & Form1.caijixz2.Checked & "|*|]]"
 
-                If (InStr(zongbaocun, "[[|*|" & Form1.caiji1.Text)) Then
+                If (InStr(zongbaocun, "[[|*|" & Form1.caiji1.Text & "|*|")) Then
                     ' MsgBox returns 1 for OK. Any other answer leaves the saved data unchanged.
                     zhi = MsgBox("已经存在！是否更新本条数据？", MsgBoxStyle.OkCancel, "本条数据存在！")
                     If (zhi = 1) Then
-                        ' The old record is rebuilt from the name up to the first "|*|]]" after
-                        ' it, so Replace swaps exactly that record.
-                        Dim str() As String = Split(zongbaocun, "[[|*|" & Form1.caiji1.Text)
+                        ' The old record is rebuilt from the whole name up to the first "|*|]]"
+                        ' after it, so Replace swaps exactly that record.
+                        Dim str() As String = Split(zongbaocun, "[[|*|" & Form1.caiji1.Text & "|*|")
                         Dim ss() As String = Split(str(1), "|*|]]")
-                        cc = "[[|*|" & Form1.caiji1.Text & ss(0) & "|*|]]"
+                        cc = "[[|*|" & Form1.caiji1.Text & "|*|" & ss(0) & "|*|]]"
 
                         zongbaocun = Replace(zongbaocun, cc, dantiaobaocun)
                     Else
@@ -836,12 +836,12 @@ next1:
                 baocuntxt("data.txt", zongbaocun, False)
                 caijibaocun(0)
             Case 2
-                If (InStr(zongbaocun, "[[|*|" & Form1.caiji1.Text)) Then
+                If (InStr(zongbaocun, "[[|*|" & Form1.caiji1.Text & "|*|")) Then
                     zhi = MsgBox("是否确定本条数据？", MsgBoxStyle.OkCancel, "删除本条！")
                     If (zhi = 1) Then
-                        Dim str() As String = Split(zongbaocun, "[[|*|" & Form1.caiji1.Text)
+                        Dim str() As String = Split(zongbaocun, "[[|*|" & Form1.caiji1.Text & "|*|")
                         Dim ss() As String = Split(str(1), "|*|]]")
-                        cc = "[[|*|" & Form1.caiji1.Text & ss(0) & "|*|]]"
+                        cc = "[[|*|" & Form1.caiji1.Text & "|*|" & ss(0) & "|*|]]"
                         zongbaocun = Replace(zongbaocun, cc, "")
 
                     Else
@@ -919,15 +919,14 @@ next1:
             Case 4
 
 
-                If (InStr(zongbaocun, Form1.caijilist.Items.Item(Form1.caijilist.SelectedIndex))) Then
-                    Dim sst() As String = Split(zongbaocun, "[[|*|" & Form1.caijilist.Items.Item(Form1.caijilist.SelectedIndex))
+                If (InStr(zongbaocun, "[[|*|" & Form1.caijilist.Items.Item(Form1.caijilist.SelectedIndex) & "|*|")) Then
+                    Dim sst() As String = Split(zongbaocun, "[[|*|" & Form1.caijilist.Items.Item(Form1.caijilist.SelectedIndex) & "|*|")
                     If (InStr(sst(1), "|*|") = 0) Then
                         Exit Function
                     End If
-                    ' dfd(0) is whatever follows the selected name in the record, empty for an
-                    ' exact match, so the fields start at index 1. dfd(9) is "True" or "False" and
-                    ' converts to Boolean.
-                    Dim dfd() As String = Split(sst(1), "|*|")
+                    ' The split takes the whole name with its "|*|", so dfd(0) is empty and the
+                    ' fields start at index 1. dfd(9) is "True" or "False" and converts to Boolean.
+                    Dim dfd() As String = Split("|*|" & sst(1), "|*|")
 
                     Form1.caiji1.Text = Form1.caijilist.Items.Item(Form1.caijilist.SelectedIndex)
                     Form1.caiji2.Text = dfd(1)
@@ -957,7 +956,7 @@ next1:
                 If (Trim(Form1.caiji2.Text) = "") Then
                     caijibaocun = "请输入采集网址"
                     Exit Function
-                ElseIf (InStr(Form1.caiji2.Text, ".") And InStr(Form1.caiji2.Text, "http://") = 0) Then
+                ElseIf (InStr(Form1.caiji2.Text, ".") And InStr(Form1.caiji2.Text, "http://") = 0 And InStr(Form1.caiji2.Text, "https://") = 0) Then
                     Form1.caiji2.Text = "http://" & Form1.caiji2.Text
                 ElseIf (InStr(Form1.caiji2.Text, ".") = 0) Then
                     caijibaocun = "采集网址输入错误，请更改"

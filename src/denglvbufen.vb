@@ -252,25 +252,27 @@ Module denglvbufen
         Else
             hy = Split("ceshi@mail.example|*|TEST_PASSWORD|*|", "|*|")
         End If
-        jgcd.zhucepd.Text = "稍等，操作中..."
+        ' dlv runs on its own thread; the window's controls are changed on theirs (zhuxian).
+        jgcd.zhuxian(Sub() jgcd.zhucepd.Text = "稍等，操作中...")
         Application.DoEvents()
-        jgcd.Label35.Text = "会 员 登 陆"
-        jgcd.zhuce.Text = "开始登陆"
-        jgcd.Panel7.Visible = False
-        jgcd.zhucepd.Text = denglv(hy(0), hy(1), hy(2))
-        jgcd.Label36.Text = jgcd.zhucepd.Text
+        jgcd.zhuxian(Sub() jgcd.Label35.Text = "会 员 登 陆")
+        jgcd.zhuxian(Sub() jgcd.zhuce.Text = "开始登陆")
+        jgcd.zhuxian(Sub() jgcd.Panel7.Visible = False)
+        Dim zhuangtai As String = denglv(hy(0), hy(1), hy(2))
+        jgcd.zhuxian(Sub() jgcd.zhucepd.Text = zhuangtai)
+        jgcd.zhuxian(Sub() jgcd.Label36.Text = jgcd.zhucepd.Text)
         If tongk() <> 3 Then
             If InStr(jgcd.zhucepd.Text, "错误") Or InStr(jgcd.Label36.Text, "免费注册") Then
-                jgcd.Label44.Text = ci(21, "", "")
+                jgcd.zhuxian(Sub() jgcd.Label44.Text = ci(21, "", ""))
             Else
-                jgcd.Label44.Text = ci(14, "", "")
+                jgcd.zhuxian(Sub() jgcd.Label44.Text = ci(14, "", ""))
 
             End If
         Else
-            jgcd.Label44.Text = ""
+            jgcd.zhuxian(Sub() jgcd.Label44.Text = "")
         End If
         rjgengxin(jgcd)
-        jgcd.kaishian.Enabled = True
+        jgcd.zhuxian(Sub() jgcd.kaishian.Enabled = True)
 
 
     End Sub
@@ -354,11 +356,11 @@ Module denglvbufen
 
                         Else
 
-                            jgcd.Panel10.Width = jgcd.Panel10.Width + 220
+                            jgcd.zhuxian(Sub() jgcd.Panel10.Width = jgcd.Panel10.Width + 220)
 
                         End If
                     Else
-                        jgcd.Panel10.Width = jgcd.Panel10.Width + 220
+                        jgcd.zhuxian(Sub() jgcd.Panel10.Width = jgcd.Panel10.Width + 220)
 
                     End If
                 End If

@@ -100,7 +100,7 @@ Public Class ymzonghe
 
             ' While paused, the result is dropped and neither the counter nor baidub moves on.
             If jgcd.zanting.Checked = False Then '停止命令
-                jgcd.ListView1.Items(xuhao).SubItems(3).Text = ssa
+                jgcd.zhuxian(Sub() jgcd.ListView1.Items(xuhao).SubItems(3).Text = ssa)
                 baidushu = baidushu + 1
 
                 jgcd.baidub(youshu)
@@ -111,7 +111,7 @@ Public Class ymzonghe
             Try
                 ' The row may no longer exist, so writing the error text is allowed to fail
                 ' silently.
-                jgcd.ListView1.Items(xuhao).SubItems(3).Text = "百度错误"
+                jgcd.zhuxian(Sub() jgcd.ListView1.Items(xuhao).SubItems(3).Text = "百度错误")
             Catch
             End Try
             baidushu = baidushu + 1
@@ -170,7 +170,7 @@ Public Class ymzonghe
 
 
             If jgcd.zanting.Checked = False Then '停止命令
-                jgcd.ListView1.Items(xuhao).SubItems(4).Text = ssa
+                jgcd.zhuxian(Sub() jgcd.ListView1.Items(xuhao).SubItems(4).Text = ssa)
                 bdzsflshu = bdzsflshu + 1
 
                 jgcd.baiduzsflb(youshu, "0")
@@ -179,7 +179,7 @@ Public Class ymzonghe
         Catch
 
             Try
-                jgcd.ListView1.Items(xuhao).SubItems(4).Text = "反链错误"
+                jgcd.zhuxian(Sub() jgcd.ListView1.Items(xuhao).SubItems(4).Text = "反链错误")
             Catch
             End Try
 
@@ -227,7 +227,7 @@ Module youjianf
 
 
         ' A send failure comes back as a status string rather than an exception, and the
-        ' message is always disposed.
+        ' message and the client are always disposed.
         Try
 
             mailClientIP.Send(mail)
@@ -237,6 +237,7 @@ Module youjianf
             zhuang = "发送失败"
         Finally
             mail.Dispose()
+            mailClientIP.Dispose()
         End Try
 
         Return zhuang

@@ -422,7 +422,7 @@ qc:
 xx:
         Next
         ' These three replacements must run in this order. "D3DD" also contains "DD", so running
-        ' the third replacement first would consume it. guofanyi undoes them in reverse order.
+        ' the third replacement first would consume it.
         strings = Replace(strings, "D3DD", "dD3")
         strings = Replace(strings, "D34D3", "DND3")
         strings = Replace(strings, "DD", "d")
@@ -521,9 +521,9 @@ xx:
                     ' a bare "(企业）", since none is longer than 10 characters. An existing "已经备案"
                     ' is never overwritten by "无".
                     If Len(jieguo) > 10 Or InStr(jieguo, "已经备案") Then
-                        jgcd.ListView1.Items(dangqiankey).SubItems(7).Text = jieguo
+                        jgcd.zhuxian(Sub() jgcd.ListView1.Items(dangqiankey).SubItems(7).Text = jieguo)
                     ElseIf InStr(jgcd.ListView1.Items(dangqiankey).SubItems(7).Text, "已经备案") = 0 Then
-                        jgcd.ListView1.Items(dangqiankey).SubItems(7).Text = "无" '写入对应的值
+                        jgcd.zhuxian(Sub() jgcd.ListView1.Items(dangqiankey).SubItems(7).Text = "无") '写入对应的值
                     End If
                     beianshu = beianshu + 1
                     jgcd.beianb(xuhao)
@@ -533,7 +533,7 @@ xx:
             ' Writing the cell can itself throw, for example for a bad key. The inner Catch keeps
             ' the counter and beianb call below from being skipped.
             Try
-                jgcd.ListView1.Items(dangqiankey).SubItems(7).Text = "备案错误"
+                jgcd.zhuxian(Sub() jgcd.ListView1.Items(dangqiankey).SubItems(7).Text = "备案错误")
             Catch
             End Try
             beianshu = beianshu + 1
@@ -667,10 +667,11 @@ huan:
     ''' </summary>
     Function guofanyi(ByVal zhii)
         Dim backstring As String = ""
-        ' These undo the three replacements at the end of fanyi, in reverse order.
-        zhii = Replace(zhii, "d", "DD")
+        ' These undo the three replacements at the end of fanyi. "d" is expanded last: done
+        ' first, it would turn the "dD3" that a 4 to 9 followed by a 3 leaves into "DDD3".
         zhii = Replace(zhii, "DND3", "D34D3")
         zhii = Replace(zhii, "dD3", "D3DD")
+        zhii = Replace(zhii, "d", "DD")
 
 
         ' The last character is left out here because it is the one-letter code for the final

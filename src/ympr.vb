@@ -19,7 +19,7 @@ Public Class ympr
 
                 CheckByte = CheckByte + 1
             End While
-            HashPR = "8" & LCase(Hex(ua))
+            HashPR = "8" & LCase(Hex(ua And &HFFFFFFFFL))
         Catch
             HashPR = "8accs"
         End Try
@@ -189,15 +189,15 @@ Public Class ympr
             If jg.zanting.Checked = True Then Exit Try
             If prshu > 5 Then
                 If jg.ListView1.Items(index - 4).SubItems(6).Text = ".." Then
-                    jg.ListView1.Items(index - 3).SubItems(6).Text = "查询失败"
+                    jg.zhuxian(Sub() jg.ListView1.Items(index - 4).SubItems(6).Text = "查询失败")
                 End If
             End If
-            jg.ListView1.Items(index).SubItems(6).Text = prj
+            jg.zhuxian(Sub() jg.ListView1.Items(index).SubItems(6).Text = prj)
             prshu = prshu + 1
             jg.przhib(id)
         Catch
             Try
-                jg.ListView1.Items(index).SubItems(6).Text = "错误"
+                jg.zhuxian(Sub() jg.ListView1.Items(index).SubItems(6).Text = "错误")
             Catch
             End Try
             prshu = prshu + 1

@@ -542,7 +542,7 @@ NMND:
             ' are all left unchanged.
             If jgcd.zanting.Checked = True Then
             Else
-                jgcd.ListView1.Items(suoyin).SubItems(5).Text = yangshishi
+                jgcd.zhuxian(Sub() jgcd.ListView1.Items(suoyin).SubItems(5).Text = yangshishi)
                 quanzshu += 1
                 jgcd.quanzb(seza)
             End If
@@ -551,7 +551,7 @@ NMND:
             ' A failed check still counts as finished. quanzshu and quanzb advance even if writing
             ' "错误" into the row also fails.
             Try
-                jgcd.ListView1.Items(suoyin).SubItems(5).Text = "错误"
+                jgcd.zhuxian(Sub() jgcd.ListView1.Items(suoyin).SubItems(5).Text = "错误")
             Catch cuowu As Exception
             End Try
             quanzshu += 1
@@ -680,9 +680,9 @@ NBSD:
     ''' </summary>
     Function guofanyi(ByVal zhii)
         ''''dynamicdns转回数字1
-        zhii = Replace(zhii, "d", "DD", 1, -1, vbBinaryCompare)
         zhii = Replace(zhii, "DND3", "D34D3", 1, -1, vbBinaryCompare)
         zhii = Replace(zhii, "dD3", "D3DD", 1, -1, vbBinaryCompare)
+        zhii = Replace(zhii, "d", "DD", 1, -1, vbBinaryCompare)
         ' Only this Left drops anything, namely the final letter, which is decoded separately
         ' below. The later Left calls use Len(zhii) - 1, which is never shorter than jgg, so they
         ' keep all of it.

@@ -52,6 +52,7 @@ Public Class ymzhuce
             ' Any socket failure becomes this exact text. The callers search the reply for it to
             ' tell server errors apart from whois answers.
             doWhoisQuery = "服务器出错"
+            whoisClient.Close()
         End Try
     End Function
     Public Function comkaishi(ByVal css As Form1)
@@ -79,7 +80,7 @@ Public Class ymzhuce
             ' name with no dot throws here and ends up in the Catch as a server error.
             houzhui = Split(Trim(domain2), ".")
             If InStr(fzqs, houzhui(1) & "|") = 0 Then
-                css.ListView1.Items(xh).SubItems(8).Text = "后缀不支持"
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "后缀不支持")
                 GoTo 2000
             End If
             ' Domains containing .cn, .org or .info are queried by cnkaishi. Here they are only
@@ -117,7 +118,7 @@ Public Class ymzhuce
 
             sousuoinfo = GetInfoServer(xxjg)
 1000:       If InStr(xxjg, "服务器出错") <> 0 Then
-                css.ListView1.Items(xh).SubItems(8).Text = "服务器出错"
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "服务器出错")
                 GoTo 2000
             End If
 
@@ -136,12 +137,12 @@ Public Class ymzhuce
             ' InStr gives positions, and Or on them is non-zero when any phrase is found.
             ' Availability is decided only by these three phrases in the lowercased reply.
             If InStr(LCase(xxjg), "no match for") Or InStr(LCase(xxjg), "not found") Or InStr(LCase(xxjg), "no matching record") Then
-                css.ListView1.Items(xh).SubItems(8).Text = "可注册"
-                css.ListView1.Items(xh).SubItems(9).Text = "0天"
-                css.ListView1.Items(xh).SubItems(10).Text = "0天"
-                css.ListView1.Items(xh).SubItems(8).ForeColor = Color.Red
-                css.ListView1.Items(xh).SubItems(9).ForeColor = Color.Red
-                css.ListView1.Items(xh).SubItems(10).ForeColor = Color.Red
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "可注册")
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).Text = "0天")
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).Text = "0天")
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).ForeColor = Color.Red)
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).ForeColor = Color.Red)
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).ForeColor = Color.Red)
 
                 ' While pdcomip is 0, the first free domain writes comip into data.txt, replacing
                 ' the text that follows the [zhip] marker. pdcomip is set first so later free
@@ -167,14 +168,14 @@ Public Class ymzhuce
                     GoTo 5000
                 End If
 
-                css.ListView1.Items(xh).SubItems(8).Text = ztt
-                css.ListView1.Items(xh).SubItems(9).Text = stt
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = ztt)
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).Text = stt)
                 ' "十天内" leaves column 10 as it was.
                 If InStr(dtt, "十天内") = 0 Then
-                    css.ListView1.Items(xh).SubItems(10).Text = dtt
+                    css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).Text = dtt)
                 End If
             Else
-                css.ListView1.Items(xh).SubItems(8).Text = "服务器错误"
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "服务器错误")
             End If
 
 
@@ -182,7 +183,7 @@ Public Class ymzhuce
             css.kz(con)
         Catch
             Try
-                css.ListView1.Items(xh).SubItems(8).Text = "服务器错误"
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "服务器错误")
             Catch
             End Try
             count = count + 1
@@ -219,11 +220,12 @@ Public Class ymzhuce
 
             ssfw = ""
             sousuoinfo = Nothing
-            If houzhui(1) = "org" Then
+            ' The last label decides .org and .cn, so "abc.org.cn" goes to the .cn server.
+            If houzhui(UBound(houzhui)) = "org" Then
                 ssfw = orgip
             ElseIf houzhui(1) = "info" Then
                 ssfw = infoip
-            ElseIf houzhui(1) = "cn" Then
+            ElseIf houzhui(UBound(houzhui)) = "cn" Then
                 ssfw = cnip
             ElseIf houzhui(1) = "com" Then
                 ssfw = cnip
@@ -251,14 +253,14 @@ Public Class ymzhuce
 
             ' A socket failure and a reply mentioning "exceeded" are both shown as a server limit.
             If InStr(xxjg, "服务器出错") Or InStr(LCase(xxjg), "exceeded") Then
-                css.ListView1.Items(xh).SubItems(8).Text = "服务器限制"
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "服务器限制")
             ElseIf InStr(LCase(xxjg), "no match for") Or InStr(LCase(xxjg), "not found") Or InStr(LCase(xxjg), "no matching record") Then
-                css.ListView1.Items(xh).SubItems(8).Text = "可注册"
-                css.ListView1.Items(xh).SubItems(9).Text = "0天"
-                css.ListView1.Items(xh).SubItems(10).Text = "0天"
-                css.ListView1.Items(xh).SubItems(8).ForeColor = Color.Red
-                css.ListView1.Items(xh).SubItems(9).ForeColor = Color.Red
-                css.ListView1.Items(xh).SubItems(10).ForeColor = Color.Red
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "可注册")
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).Text = "0天")
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).Text = "0天")
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).ForeColor = Color.Red)
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).ForeColor = Color.Red)
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).ForeColor = Color.Red)
 
             ElseIf InStr(LCase(xxjg), "date:") Then
                 Dim tt() As String
@@ -275,15 +277,15 @@ Public Class ymzhuce
                     GoTo 5000
                 End If
 
-                css.ListView1.Items(xh).SubItems(8).Text = ztt
-                css.ListView1.Items(xh).SubItems(9).Text = stt
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = ztt)
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).Text = stt)
                 If InStr(dtt, "十天内") = 0 Then
-                    css.ListView1.Items(xh).SubItems(10).Text = dtt
+                    css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).Text = dtt)
                 End If
             Else
                 ' Here a reply with neither an availability phrase nor "date:" is shown as
                 ' registered. comkaishi shows server error in the same case.
-                css.ListView1.Items(xh).SubItems(8).Text = "已被注册"
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "已被注册")
             End If
 
 2000:       cxshu = cxshu + 1
@@ -292,7 +294,7 @@ Public Class ymzhuce
 5000:
         Catch
             Try
-                css.ListView1.Items(xh).SubItems(8).Text = "服务器错误"
+                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "服务器错误")
             Catch
             End Try
             cxshu = cxshu + 1
@@ -450,7 +452,7 @@ Public Class ymzhuce
                 End If
             End If
         Catch
-            If (InStr(LCase(queryTxt), "no match for") = 0 And InStr(LCase(queryTxt), "not found") = 0) And InStr(LCase(queryTxt), "no matching record") Then
+            If (InStr(LCase(queryTxt), "no match for") = 0 And InStr(LCase(queryTxt), "not found") = 0) And InStr(LCase(queryTxt), "no matching record") = 0 Then
                 kuaizhao = "已被注册||n天||n天"
             End If
         End Try
