@@ -96,7 +96,9 @@ Public Class CollectTests
         Assert.All(Ui.Column(10), Sub(c) Assert.Equal(Date.Today.AddDays(2) & "凌晨", c))
         ' A second capture of that day and kind reads the cached file.
         Dim file As String = IO.Path.Combine(cache, Format(Date.Today.AddDays(1), "yyyyMdd") & "m-ybpr.txt")
-        IO.File.WriteAllText(file, "...ed.com|---|域名备案:已备案 沪ICP备1号|---|真实外链：1|---|百度收录：2|---|GooglePR：3|---|百度权重：4" & vbCrLf)
+        IO.File.WriteAllText(file, "...ed.com|---|域名备案:已备案 沪ICP备1号|---|真实外链：1|---|百度收录：2|---|GooglePR：3|---|百度权重：4" & vbCrLf &
+                             "...sh.com|---|域名备案:未备案 真实外链：1 百度收录：2 GooglePR：3 百度权重：4" & vbCrLf)
+        ' A line with every label but too few fields is passed over.
         Capture(Ui.Window.baymcji)
         Assert.Equal({"...ed.com"}, Ui.Column(1))
     End Sub

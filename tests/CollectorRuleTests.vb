@@ -41,10 +41,29 @@ Public Class CollectorRuleTests
         Assert.Equal("已经存在！是否更新本条数据？", Ui.LastMessage())
         Assert.Contains("|*|Sample list|*|http://list.standin.test/list_*.html|*|1|*|2|*|", Ui.DataTxt())
         Assert.DoesNotContain("|*|1|*|3|*|", Ui.DataTxt())
+        ' A rule whose name begins an older rule's is one of its own, to save, load and delete;
+        ' an https address stays as typed.
         Ui.Run(Sub()
-                   w.caijilist.SelectedIndex = w.caijilist.Items.IndexOf("Sample list")
-                   Ui.Click(w.caijiand)
+                   Ui.Click(w.caijianb)
+                   w.caiji1.Text = "Sample"
+                   w.caiji2.Text = "https://list.standin.test/list_1.html"
+                   w.caiji5.Text = "<ul>"
+                   w.caiji6.Text = "</ul>"
+                   Ui.Click(w.caijiane)
                End Sub)
+        Assert.Contains("[[|*|Sample|*|https://list.standin.test/list_1.html|*|", Ui.DataTxt())
+        Assert.Contains("[[|*|Sample list|*|http://list.standin.test/list_*.html|*|1|*|2|*|", Ui.DataTxt())
+        Dim pick = Sub(name As String) Ui.Run(Sub()
+                                                   w.caijilist.SelectedIndex = w.caijilist.Items.IndexOf(name)
+                                                   Ui.Click(w.caijilist)
+                                               End Sub)
+        pick("Sample")
+        Assert.Equal("https://list.standin.test/list_1.html", Ui.Get(Function() w.caiji2.Text))
+        Ui.Run(Sub() Ui.Click(w.caijiand))
+        Assert.DoesNotContain("[[|*|Sample|*|", Ui.DataTxt())
+        Assert.Contains("[[|*|Sample list|*|", Ui.DataTxt())
+        pick("Sample list")
+        Ui.Run(Sub() Ui.Click(w.caijiand))
         Assert.Equal("是否确定本条数据？", Ui.LastMessage())
         Assert.DoesNotContain("Sample list", Ui.DataTxt())
         Assert.DoesNotContain("Sample list", Ui.Get(Function() w.caijilist.Items.Cast(Of String)().ToArray()))

@@ -47,6 +47,9 @@ Public Class ListTests
         Assert.Equal({"two.com"}, Ui.Column(1))
         Filter("域名年龄大于", "1100")
         Assert.Equal({"one.com"}, Ui.Column(1))
+        ' An age of days alone counts them: "400天" is 400 days.
+        Filter("域名年龄大于", "300")
+        Assert.Equal({"one.com", "two.com"}, Ui.Column(1))
         ' An unqueried ".." countdown is kept.
         Filter("删除时间小于", "10")
         Assert.Equal({"one.com", "three.com"}, Ui.Column(1))

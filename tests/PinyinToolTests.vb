@@ -54,6 +54,14 @@ Public Class PinyinToolTests
         Threading.Thread.Sleep(2000)
         Assert.Equal({".", ".", "."}, {Col(t, 3)(10), Col(t, 4)(10), Col(t, 5)(10)})
         Assert.DoesNotContain(Limit, Ui.Messages)
+        ' While a query runs, filtering (which rebuilds the list) is refused.
+        Ui.Run(Sub()
+                   t.Button2.Text = "停止查询"
+                   Ui.Click(t.Button1)
+                   t.Button2.Text = "开始查询"
+               End Sub)
+        Assert.Equal("请先停止查询！", Ui.LastMessage())
+        Assert.Equal(13, Ui.Get(Function() t.ListView1.Items.Count))
     End Sub
 
     <Fact>
@@ -150,8 +158,11 @@ Public Class PinyinToolTests
                              Return {t.guolv(t.lobdotcna(Module1.cwc360 & "/suggest?word=lvyou", False), "360"),
                                      t.guolv(t.lobdotcna(Module1.sougoucwc & "/sugg/ajaj_json.jsp?key=lvyou", True), "ss"),
                                      t.guolv(t.lobdotcna(Module1.cwc360 & "/suggest?word=zzzqqq", False), "360"),
-                                     t.guolv(t.lobdotcna(Module1.sougoucwc & "/sugg/ajaj_json.jsp?key=zzzqqq", True), "ss")}
+                                     t.guolv(t.lobdotcna(Module1.sougoucwc & "/sugg/ajaj_json.jsp?key=zzzqqq", True), "ss"),
+                                     t.guolv(t.lobdotcna(Module1.baiducwc & "/su?wd=lanqiu", True), "bd"),
+                                     t.guolv(t.lobdotcna(Module1.sougoucwc & "/sugg/ajaj_json.jsp?key=lanqiu", True), "ss")}
                          End Function)
-        Assert.Equal({"[旅游][旅游攻略][旅游景点][旅游网][旅游网站]", "[旅游攻略][旅游景点][旅游网][旅游网站]", "0", "0"}, got)
+        ' A single suggestion (the last two) is kept in Baidu's and Sogou's formats too.
+        Assert.Equal({"[旅游][旅游攻略][旅游景点][旅游网][旅游网站]", "[旅游攻略][旅游景点][旅游网][旅游网站]", "0", "0", "[篮球]", "[篮球]"}, got)
     End Sub
 End Class

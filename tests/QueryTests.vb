@@ -63,12 +63,17 @@ Public Class QueryTests
         Query("4", "dianzi88.com", "meishi.com", "kaixin.org", "qwzxk.com", "nothere77.com")
         ' A name without a rank gets an empty answer, which the program shows as 0.
         Assert.Equal({"4", "6", "3", "0", "0"}, Results(6))
+        ' The check code of the query is "8" and at most eight hex digits, a negative hash too.
+        Dim pr As New ympr
+        pr.GetGooglePR("dianzi88.com")
+        Assert.All({"dianzi88.com", "meishi.com", "kaixin.org", "qwzxk.com", "nothere77.com"}, Sub(n) Assert.Matches("^8[0-9a-f]{1,8}$", CStr(pr.HashPR(n))))
     End Sub
 
     <Fact>
     Public Sub J8_IcpFiling()
-        Query("5", "dianzi88.com", "88168.com", "haoyun.com", "9527.cn", "qwzxk.com", "nothere77.com")
-        Assert.Equal({"(企业）京icp备11020345号", "(个人）粤icp备44056789号", "(个人）苏icp备10023456号", "(个人）京icp备10098765号", "无", "无"}, Results(7))
+        ' jiajuwang.com's number has a 4 followed by 3 and then a 4, the digits fanyi shortens most.
+        Query("5", "dianzi88.com", "88168.com", "haoyun.com", "9527.cn", "qwzxk.com", "nothere77.com", "jiajuwang.com")
+        Assert.Equal({"(企业）京icp备11020345号", "(个人）粤icp备44056789号", "(个人）苏icp备10023456号", "(个人）京icp备10098765号", "无", "无", "(企业）鲁icp备37043456号"}, Results(7))
     End Sub
 
     <Fact>
