@@ -41,6 +41,7 @@ Partial Public Class Form1
             kaishian.Text = "停止查询"
 
             zanting.Checked = False
+            chaxunlun += 1
             count = 0
             cxshu = 0
             xzzz = 0

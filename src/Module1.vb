@@ -5,6 +5,8 @@ Imports System.IO
 
 Module Module1
     Public count, cxshu, xccc, xzzz, prshu, beianshu, baidushu, bdzsflshu, bdzszhi, quanzshu, pifuii, caijishu, tirm5 As Integer
+    ''' <summary>Query run number, raised on each start: a worker of an earlier run drops its result.</summary>
+    Public chaxunlun As Integer
     Public shijian1 As Date
 
     Public hyid As String = 0, pdcomip As Integer = 0, dantiaobaocun As String = ""

@@ -7,6 +7,7 @@ Public Class ymzonghe
     Public baidudomainzhi As String 'X|相关序号|显示序号  这个列表是有多少个显示多少个
 
     Public bdzsflzhi As String
+    Dim lun As Integer = chaxunlun ' the query run this worker belongs to
 
     Public lishizhi As String
 
@@ -98,8 +99,9 @@ Public Class ymzonghe
 
             Dim ssa As String = baiducxa(zhy1)
 
-            ' While paused, the result is dropped and neither the counter nor baidub moves on.
-            If jgcd.zanting.Checked = False Then '停止命令
+            ' While paused, or once a new run has started, the result is dropped and neither the
+            ' counter nor baidub moves on.
+            If jgcd.zanting.Checked = False And lun = chaxunlun Then '停止命令
                 jgcd.zhuxian(Sub() jgcd.ListView1.Items(xuhao).SubItems(3).Text = ssa)
                 baidushu = baidushu + 1
 
@@ -169,7 +171,7 @@ Public Class ymzonghe
             Dim ssa As String = baiducxa(zhy1)
 
 
-            If jgcd.zanting.Checked = False Then '停止命令
+            If jgcd.zanting.Checked = False And lun = chaxunlun Then '停止命令
                 jgcd.zhuxian(Sub() jgcd.ListView1.Items(xuhao).SubItems(4).Text = ssa)
                 bdzsflshu = bdzsflshu + 1
 

@@ -5,6 +5,7 @@
 ''' </summary>
 Public Class ymbeian
     Public domain As String
+    Dim lun As Integer = chaxunlun ' the query run this worker belongs to
     Dim whoisTable As New Hashtable
     ''' <summary>
     ''' Counts ASCII letters and digits in the trimmed input and returns "letters||digits". For
@@ -512,9 +513,9 @@ xx:
                 jgcd.beianb(xuhao)
             Else
                 Dim jieguo As String = beianfy(ddlx)   '第一个是域名
-                ' While zanting is checked, the result is discarded. beianshu is not incremented
-                ' and beianb is not called for this row.
-                If jgcd.zanting.Checked Then
+                ' While zanting is checked, or once a new run has started, the result is discarded.
+                ' beianshu is not incremented and beianb is not called for this row.
+                If jgcd.zanting.Checked Or lun <> chaxunlun Then
 
                 Else
                     ' Short results are written as "无". This includes "暂不支持", "备案错误", "查询错误！" and

@@ -3,6 +3,7 @@ Imports System.Data.SqlClient
 Public Class ympr
     Private whoisTable As New Hashtable
     Public domain As String
+    Dim lun As Integer = chaxunlun ' the query run this worker belongs to
 
 
     Public Function HashPR(ByVal URL As Object)
@@ -186,7 +187,7 @@ Public Class ympr
 
             Dim prj As String
             prj = GetGooglePR(url)
-            If jg.zanting.Checked = True Then Exit Try
+            If jg.zanting.Checked = True Or lun <> chaxunlun Then Exit Try
             If prshu > 5 Then
                 If jg.ListView1.Items(index - 4).SubItems(6).Text = ".." Then
                     jg.zhuxian(Sub() jg.ListView1.Items(index - 4).SubItems(6).Text = "查询失败")

@@ -8,6 +8,7 @@ Public Class ymquanz
     ''' goes to quanzb and the row indexes ListView1.
     ''' </summary>
     Public domain As String
+    Dim lun As Integer = chaxunlun ' the query run this worker belongs to
     Dim whoisTable As Hashtable = New Hashtable
     ''' <summary>
     ''' Returns "letters||digits" for the trimmed text, counting only ASCII A-Z, a-z and 0-9. For
@@ -538,9 +539,9 @@ NMND:
         Dim yangshishi As String
         Try
             yangshishi = beianfy(zhiguan)
-            ' While zanting is checked, the result is dropped and the cell, quanzshu and quanzb
-            ' are all left unchanged.
-            If jgcd.zanting.Checked = True Then
+            ' While zanting is checked, or once a new run has started, the result is dropped and
+            ' the cell, quanzshu and quanzb are all left unchanged.
+            If jgcd.zanting.Checked = True Or lun <> chaxunlun Then
             Else
                 jgcd.zhuxian(Sub() jgcd.ListView1.Items(suoyin).SubItems(5).Text = yangshishi)
                 quanzshu += 1

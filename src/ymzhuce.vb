@@ -15,6 +15,7 @@ Imports Microsoft.Win32
 Public Class ymzhuce
     Dim whoisTable As Hashtable
     Public domain As String
+    Dim lun As Integer = chaxunlun ' the query run this worker belongs to
     Public Sub New()
         whoisTable = New Hashtable
     End Sub
@@ -122,9 +123,9 @@ Public Class ymzhuce
                 GoTo 2000
             End If
 
-            ' A paused run leaves through 5000 without raising count or calling kz. The row stays
-            ' unfilled.
-            If css.zanting.Checked = True Then
+            ' A paused run, or one a new run has replaced, leaves through 5000 without raising
+            ' count or calling kz. The row stays unfilled.
+            If css.zanting.Checked = True Or lun <> chaxunlun Then
                 GoTo 5000
             End If
 
@@ -164,7 +165,7 @@ Public Class ymzhuce
                 stt = tt(1)
                 dtt = tt(2)
 
-                If css.zanting.Checked = True Then
+                If css.zanting.Checked = True Or lun <> chaxunlun Then
                     GoTo 5000
                 End If
 
@@ -247,7 +248,7 @@ Public Class ymzhuce
 
             sousuoinfo = GetInfoServer(xxjg)
 
-1000:       If css.zanting.Checked = True Then
+1000:       If css.zanting.Checked = True Or lun <> chaxunlun Then
                 GoTo 5000
             End If
 
@@ -273,7 +274,7 @@ Public Class ymzhuce
                 stt = tt(1)
                 dtt = tt(2)
 
-                If css.zanting.Checked = True Then
+                If css.zanting.Checked = True Or lun <> chaxunlun Then
                     GoTo 5000
                 End If
 

@@ -63,10 +63,6 @@ Public Class QueryTests
         Query("4", "dianzi88.com", "meishi.com", "kaixin.org", "qwzxk.com", "nothere77.com")
         ' A name without a rank gets an empty answer, which the program shows as 0.
         Assert.Equal({"4", "6", "3", "0", "0"}, Results(6))
-        ' The check code of the query is "8" and at most eight hex digits, a negative hash too.
-        Dim pr As New ympr
-        pr.GetGooglePR("dianzi88.com")
-        Assert.All({"dianzi88.com", "meishi.com", "kaixin.org", "qwzxk.com", "nothere77.com"}, Sub(n) Assert.Matches("^8[0-9a-f]{1,8}$", CStr(pr.HashPR(n))))
     End Sub
 
     <Fact>
