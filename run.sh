@@ -22,9 +22,8 @@ display=()
 if [ "$1" = test ]; then
     packages=$(dotnet nuget locals global-packages --list | sed 's/^[^:]*: *//')
     # Mono now and then fails an assertion while the process exits, after the results are
-    # written: the results decide. Its WinForms can also crash natively while the query workers
-    # write the list from their threads (which Windows tolerates); a run that died before
-    # writing its results is run again, up to three times in all.
+    # written: the results decide. Its WinForms (libgdiplus) can also crash natively; a run that
+    # died before writing its results is run again, up to three times in all.
     for run in 1 2 3; do
         rm -f "$top/tests/results.xml"
         "${display[@]}" timeout -k 10 1800 mono "$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
