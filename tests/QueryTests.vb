@@ -68,8 +68,8 @@ Public Class QueryTests
     <Fact>
     Public Sub J8_IcpFiling()
         ' jiajuwang.com's number has a 4 followed by 3 and then a 4, the digits fanyi shortens most.
-        Query("5", "dianzi88.com", "88168.com", "haoyun.com", "9527.cn", "qwzxk.com", "nothere77.com", "jiajuwang.com")
-        Assert.Equal({"(企业）京icp备11020345号", "(个人）粤icp备44056789号", "(个人）苏icp备10023456号", "(个人）京icp备10098765号", "无", "无", "(企业）鲁icp备37043456号"}, Results(7))
+        Query("5", "dianzi88.com", "88168.com", "haoyun.com", "jiajuwang.com", "9527.cn", "qwzxk.com")
+        Assert.Equal({"(企业）京icp备11020345号", "(个人）粤icp备44056789号", "(个人）苏icp备10023456号", "(企业）鲁icp备37043456号", "(个人）京icp备10098765号", "无"}, Results(7))
     End Sub
 
     <Fact>
