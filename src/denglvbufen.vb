@@ -255,12 +255,16 @@ Module denglvbufen
         ' dlv runs on its own thread; the window's controls are changed on theirs (zhuxian).
         jgcd.zhuxian(Sub() jgcd.zhucepd.Text = "稍等，操作中...")
         Application.DoEvents()
-        jgcd.zhuxian(Sub() jgcd.Label35.Text = "会 员 登 陆")
-        jgcd.zhuxian(Sub() jgcd.zhuce.Text = "开始登陆")
-        jgcd.zhuxian(Sub() jgcd.Panel7.Visible = False)
+        jgcd.zhuxian(Sub()
+                         jgcd.Label35.Text = "会 员 登 陆"
+                         jgcd.zhuce.Text = "开始登陆"
+                         jgcd.Panel7.Visible = False
+                     End Sub)
         Dim zhuangtai As String = denglv(hy(0), hy(1), hy(2))
-        jgcd.zhuxian(Sub() jgcd.zhucepd.Text = zhuangtai)
-        jgcd.zhuxian(Sub() jgcd.Label36.Text = jgcd.zhucepd.Text)
+        jgcd.zhuxian(Sub()
+                         jgcd.zhucepd.Text = zhuangtai
+                         jgcd.Label36.Text = jgcd.zhucepd.Text
+                     End Sub)
         If tongk() <> 3 Then
             If InStr(jgcd.zhucepd.Text, "错误") Or InStr(jgcd.Label36.Text, "免费注册") Then
                 jgcd.zhuxian(Sub() jgcd.Label44.Text = ci(21, "", ""))

@@ -138,12 +138,14 @@ Public Class ymzhuce
             ' InStr gives positions, and Or on them is non-zero when any phrase is found.
             ' Availability is decided only by these three phrases in the lowercased reply.
             If InStr(LCase(xxjg), "no match for") Or InStr(LCase(xxjg), "not found") Or InStr(LCase(xxjg), "no matching record") Then
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "可注册")
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).Text = "0天")
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).Text = "0天")
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).ForeColor = Color.Red)
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).ForeColor = Color.Red)
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).ForeColor = Color.Red)
+                css.zhuxian(Sub()
+                                css.ListView1.Items(xh).SubItems(8).Text = "可注册"
+                                css.ListView1.Items(xh).SubItems(9).Text = "0天"
+                                css.ListView1.Items(xh).SubItems(10).Text = "0天"
+                                css.ListView1.Items(xh).SubItems(8).ForeColor = Color.Red
+                                css.ListView1.Items(xh).SubItems(9).ForeColor = Color.Red
+                                css.ListView1.Items(xh).SubItems(10).ForeColor = Color.Red
+                            End Sub)
 
                 ' While pdcomip is 0, the first free domain writes comip into data.txt, replacing
                 ' the text that follows the [zhip] marker. pdcomip is set first so later free
@@ -169,8 +171,10 @@ Public Class ymzhuce
                     GoTo 5000
                 End If
 
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = ztt)
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).Text = stt)
+                css.zhuxian(Sub()
+                                css.ListView1.Items(xh).SubItems(8).Text = ztt
+                                css.ListView1.Items(xh).SubItems(9).Text = stt
+                            End Sub)
                 ' "十天内" leaves column 10 as it was.
                 If InStr(dtt, "十天内") = 0 Then
                     css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).Text = dtt)
@@ -256,12 +260,14 @@ Public Class ymzhuce
             If InStr(xxjg, "服务器出错") Or InStr(LCase(xxjg), "exceeded") Then
                 css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "服务器限制")
             ElseIf InStr(LCase(xxjg), "no match for") Or InStr(LCase(xxjg), "not found") Or InStr(LCase(xxjg), "no matching record") Then
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "可注册")
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).Text = "0天")
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).Text = "0天")
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).ForeColor = Color.Red)
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).ForeColor = Color.Red)
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).ForeColor = Color.Red)
+                css.zhuxian(Sub()
+                                css.ListView1.Items(xh).SubItems(8).Text = "可注册"
+                                css.ListView1.Items(xh).SubItems(9).Text = "0天"
+                                css.ListView1.Items(xh).SubItems(10).Text = "0天"
+                                css.ListView1.Items(xh).SubItems(8).ForeColor = Color.Red
+                                css.ListView1.Items(xh).SubItems(9).ForeColor = Color.Red
+                                css.ListView1.Items(xh).SubItems(10).ForeColor = Color.Red
+                            End Sub)
 
             ElseIf InStr(LCase(xxjg), "date:") Then
                 Dim tt() As String
@@ -278,8 +284,10 @@ Public Class ymzhuce
                     GoTo 5000
                 End If
 
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = ztt)
-                css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(9).Text = stt)
+                css.zhuxian(Sub()
+                                css.ListView1.Items(xh).SubItems(8).Text = ztt
+                                css.ListView1.Items(xh).SubItems(9).Text = stt
+                            End Sub)
                 If InStr(dtt, "十天内") = 0 Then
                     css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(10).Text = dtt)
                 End If
