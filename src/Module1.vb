@@ -128,7 +128,7 @@ Module Module1
 
         Form1.ProgressBar1.Value = 0
         Form1.ProgressBar1.Value = 100
-        Form1.labexiazai.Text = "完成！请筛选域名"
+        If System.IO.File.Exists(txt1) Then Form1.labexiazai.Text = "完成！请筛选域名"
         Form1.Buttonsx.Enabled = True
         Form1.sdeng6.Visible = False
         Form1.Timer3.Enabled = False

@@ -40,6 +40,12 @@ Public Class DownloadTests
         Try
             ' Only hotelx.com is deleted in three days; CNNIC lists today and the next two days.
             Assert.Equal({"1", "0", "0", "0", "0", "无数据"}, Download(Date.Today.AddDays(3)))
+            ' The list is read for the picker's date: with no file for that day, the failure stays shown.
+            Ui.Run(Sub()
+                       Ui.Window.DateTimePicker1.Value = Date.Today.AddDays(4)
+                       Module1.ymhouqu()
+                   End Sub)
+            Assert.Equal("操作失败！", Ui.Get(Function() Ui.Window.labexiazai.Text))
         Finally
             Ui.Run(Sub() Ui.Window.DateTimePicker1.Value = Date.Today)
         End Try
