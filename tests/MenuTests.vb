@@ -4,6 +4,8 @@ Public Class MenuTests
         Ui.Fresh()
         IO.File.Delete(IO.Path.Combine(Ui.WorkDir, "shoucang.txt"))
         Ui.AddDomains("fav-one.com", "fav-two.net")
+        Ui.Run(Sub() Ui.Click(Ui.Window.zsgsc))
+        Assert.Equal("您还没有收藏过任何域名！", Ui.LastMessage())
         Ui.Run(Sub()
                    Ui.Window.ListView1.Items(1).Selected = True
                    Ui.Click(Ui.Window.xialafz)
