@@ -31,7 +31,7 @@ Public Class CollectTests
     End Function
 
     <Fact>
-    Public Sub J17_CollectsOnePageAndGoesOnToFiltering()
+    Public Sub CollectsOnePageAndGoesOnToFiltering()
         Ui.Fresh()
         NewRule("standin-one", "http://list.standin.test/list_1.html", Nothing)
         Assert.Contains("[[|*|standin-one|*|http://list.standin.test/list_1.html|*|", IO.File.ReadAllText(IO.Path.Combine(Ui.WorkDir, "data.txt")))
@@ -42,7 +42,7 @@ Public Class CollectTests
     End Sub
 
     <Fact>
-    Public Sub J17_TestFetchAndPagesFromToWithTheNameFilters()
+    Public Sub TestFetchAndPagesFromToWithTheNameFilters()
         Ui.Fresh()
         NewRule("standin-pages", "http://list.standin.test/list_*.html", {"1", "3"}, "com|net", "88")
         Ui.Run(Sub() Ui.Click(Ui.Window.caijiang))
@@ -60,7 +60,7 @@ Public Class CollectTests
     End Sub
 
     <Fact>
-    Public Sub J18_CapturesAMaskedSampleOfTheDaysExpiredNames()
+    Public Sub CapturesAMaskedSampleOfTheDaysExpiredNames()
         Ui.Fresh()
         Ui.Run(Sub()
                    Ui.Window.yi7.Checked = True
@@ -74,7 +74,7 @@ Public Class CollectTests
     End Sub
 
     <Fact>
-    Public Sub J18_RecordKindsByDayFiledAndUnfiledAndTheCache()
+    Public Sub RecordKindsByDayFiledAndUnfiledAndTheCache()
         Ui.Fresh()
         Dim cache As String = IO.Path.Combine(Ui.WorkDir, "zongyuming")
         If IO.Directory.Exists(cache) Then IO.Directory.Delete(cache, True)

@@ -1,6 +1,6 @@
 Public Class CollectorRuleTests
     <Fact>
-    Public Sub J17_RuleIsCheckedSavedEditedAndDeleted()
+    Public Sub RuleIsCheckedSavedEditedAndDeleted()
         Ui.Fresh()
         Dim w = Ui.Window
         Ui.Run(Sub()

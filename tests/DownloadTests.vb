@@ -22,7 +22,7 @@ Public Class DownloadTests
     End Function
 
     <Fact>
-    Public Sub J14_DownloadsTodaysListsBySuffixAndOpensACount()
+    Public Sub DownloadsTodaysListsBySuffixAndOpensACount()
         Ui.Fresh()
         Assert.Equal({"6", "4", "2", "4", "2", "3"}, Download(Date.Today))
         Assert.True(Ui.Get(Function() Ui.Window.Buttonsx.Enabled))
@@ -35,7 +35,7 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
-    Public Sub J14_ADayWithoutACnListShowsNoData()
+    Public Sub ADayWithoutACnListShowsNoData()
         Ui.Fresh()
         Try
             ' Only hotelx.com is deleted in three days; CNNIC lists today and the next two days.

@@ -1,6 +1,6 @@
 Public Class FrameTests
     <Fact>
-    Public Sub J2_SkinsCycleAndHoverColours()
+    Public Sub SkinsCycleAndHoverColours()
         Ui.Start()
         Dim before As Integer = Module1.pifuii
         Ui.Run(Sub() Ui.Click(Ui.Window.zuopifu))
@@ -24,7 +24,7 @@ Public Class FrameTests
     End Sub
 
     <Fact>
-    Public Sub J2_MinimizeDragCloseAndTrayMenu()
+    Public Sub MinimizeDragCloseAndTrayMenu()
         Ui.Fresh()
         Dim down = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Assert.Null(Ui.Run(Sub() down.Invoke(Ui.Window.zuopifutu, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})))

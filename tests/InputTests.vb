@@ -1,6 +1,6 @@
 Public Class InputTests
     <Fact>
-    Public Sub J3_TypedDomainsAreListedAndWrongInputRefused()
+    Public Sub TypedDomainsAreListedAndWrongInputRefused()
         Ui.Fresh()
         ' Enter in a multi-line box on Mono ends a line with LF alone.
         Ui.Run(Sub()
@@ -20,7 +20,7 @@ Public Class InputTests
     End Sub
 
     <Fact>
-    Public Sub J3_DroppedTextFileIsReadIntoTheList()
+    Public Sub DroppedTextFileIsReadIntoTheList()
         Ui.Fresh()
         Dim file As String = IO.Path.Combine(Ui.WorkDir, "drop.txt")
         IO.File.WriteAllText(file, "www.First-one.com" & vbCrLf & "second.cn, junk" & vbCrLf & "third.org")
@@ -36,7 +36,7 @@ Public Class InputTests
     End Sub
 
     <Fact>
-    Public Sub J10_SelectAllAndWwwBoxes()
+    Public Sub SelectAllAndWwwBoxes()
         Ui.Fresh()
         Ui.AddDomains("abc.com", "www.def.net")
         Ui.Run(Sub() Ui.Click(Ui.Window.ks9))

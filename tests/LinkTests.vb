@@ -5,7 +5,7 @@ Public Class LinkTests
     End Function
 
     <Fact>
-    Public Sub J24_SiteAndHelpLinksGoToTheBrowser()
+    Public Sub SiteAndHelpLinksGoToTheBrowser()
         Ui.Start()
         Ui.Run(Sub()
                    Ui.Click(Ui.Window.zuogw)
@@ -17,7 +17,7 @@ Public Class LinkTests
     End Sub
 
     <Fact>
-    Public Sub J21_VideoTabNavigatesToTheVideoAddress()
+    Public Sub VideoTabNavigatesToTheVideoAddress()
         Ui.Start()
         ' This machine's WebBrowser has no engine to draw the page; the navigation is asked for.
         Assert.Null(Ui.Run(Sub() Ui.Click(Ui.Window.zuoyuying)))
@@ -26,7 +26,7 @@ Public Class LinkTests
     End Sub
 
     <Fact>
-    Public Sub J23_WhoisServerAddressCheck()
+    Public Sub WhoisServerAddressCheck()
         Ui.Start()
         Assert.Equal("127.0.0.1", Ui.Get(Function() Module1.zhuanIP("localhost")))
         Ui.Run(Sub() Ui.Click(Ui.Window.Label39))

@@ -9,7 +9,7 @@ Public Class ListTests
     End Sub
 
     <Fact>
-    Public Sub J11_FilterGoBackAndSortByColumn()
+    Public Sub FilterGoBackAndSortByColumn()
         Ui.Fresh()
         Ui.AddDomains("abcdef.net", "abc.com", "a.cn", "ab.org")
         Filter("长度等于", "3")
@@ -27,7 +27,7 @@ Public Class ListTests
     End Sub
 
     <Fact>
-    Public Sub J11_RulesReadTheirColumns()
+    Public Sub RulesReadTheirColumns()
         Ui.Fresh()
         Ui.AddDomains("one.com", "two.com", "three.com")
         ' Query results as the query columns hold them.
@@ -63,7 +63,7 @@ Public Class ListTests
     End Sub
 
     <Fact>
-    Public Sub J12_NonMemberExportGetsUpgradePromptAndMovesToPinyinTool()
+    Public Sub NonMemberExportGetsUpgradePromptAndMovesToPinyinTool()
         Ui.Fresh()
         Ui.AddDomains("abc.com", "def.net")
         Dim lishi As String = IO.Path.Combine(Ui.WorkDir, "lishiym.txt")

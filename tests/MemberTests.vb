@@ -9,7 +9,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Public Sub J19_SignInIsCheckedThenRefused()
+    Public Sub SignInIsCheckedThenRefused()
         Ui.Fresh()
         SignIn("nomail", "pw")
         Assert.Equal("账户填写错误，只能为邮箱！", Ui.Get(Function() Ui.Window.zhucepd.Text))
@@ -34,7 +34,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Public Sub J19_RegistrationIsCheckedThenRefused()
+    Public Sub RegistrationIsCheckedThenRefused()
         Ui.Fresh()
         Dim register = Sub(password2 As String, qq As String)
                            Ui.Run(Sub()
@@ -56,7 +56,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Public Sub J19_UpgradeLinksDownlineAndNotices()
+    Public Sub UpgradeLinksDownlineAndNotices()
         Ui.Fresh()
         Dim log As String = IO.Path.Combine(Ui.WorkDir, "rundll32.log")
         Ui.Run(Sub()
@@ -89,7 +89,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Public Sub J20_UpdatePanelOffersAndDownloadsTheUpdate()
+    Public Sub UpdatePanelOffersAndDownloadsTheUpdate()
         Ui.Fresh()
         Dim update As String = IO.Path.Combine(Ui.WorkDir, "update.exe")
         IO.File.Delete(update)

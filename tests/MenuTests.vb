@@ -1,6 +1,6 @@
 Public Class MenuTests
     <Fact>
-    Public Sub J13_CopyAndFavourites()
+    Public Sub CopyAndFavourites()
         Ui.Fresh()
         IO.File.Delete(IO.Path.Combine(Ui.WorkDir, "shoucang.txt"))
         Ui.AddDomains("fav-one.com", "fav-two.net")
@@ -25,7 +25,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub J13_RegistrarAddedAndRemovedInDataTxt()
+    Public Sub RegistrarAddedAndRemovedInDataTxt()
         Ui.Fresh()
         Ui.Answers.Enqueue("www.newreg.example")
         Ui.Run(Sub() Ui.Click(Ui.Window.tianjia))

@@ -12,7 +12,7 @@ Public Class NameTests
     End Sub
 
     <Fact>
-    Public Sub J15_FilterDownloadedNamesByClassLengthSuffixAndKeyword()
+    Public Sub FilterDownloadedNamesByClassLengthSuffixAndKeyword()
         Ui.Fresh()
         ' The list file a download of the picker's date leaves in the working folder.
         Dim day As Date = Ui.Get(Function() Ui.Window.DateTimePicker1.Value)
@@ -38,7 +38,7 @@ Public Class NameTests
     End Sub
 
     <Fact>
-    Public Sub J16_GeneratesNamesFromPattern()
+    Public Sub GeneratesNamesFromPattern()
         Ui.Fresh()
         Ui.Run(Sub()
                    Ui.Window.shengchenggs.Text = "ab**.com"

@@ -26,7 +26,7 @@ Public Class PinyinToolTests
     End Sub
 
     <Fact>
-    Public Sub J22_QueryFillsWordColumnsAndStopsAfterRowTen()
+    Public Sub QueryFillsWordColumnsAndStopsAfterRowTen()
         Dim t = Open()
         ' Row 9 has no suggestions anywhere; row 10 is the first the second shopping service gets.
         Query(t, "shouji.com", "lvyou.net", "meishi.com", "jiaju.com", "fangchan.com", "qiche.com", "yingyu.com",
@@ -43,7 +43,7 @@ Public Class PinyinToolTests
     End Sub
 
     <Fact>
-    Public Sub J22_StopButtonEndsTheQuery()
+    Public Sub StopButtonEndsTheQuery()
         Dim t = Open()
         Ui.Run(Sub()
                    t.TxtFile1.Text = String.Join(vbCrLf, Enumerable.Range(1, 13).Select(Function(i) "stop" & i & ".com"))
@@ -65,7 +65,7 @@ Public Class PinyinToolTests
     End Sub
 
     <Fact>
-    Public Sub J22_DroppedTxtFileFillsTheList()
+    Public Sub DroppedTxtFileFillsTheList()
         Dim t = Open()
         ' Only a path with a drive ":\" passes; MONO_IOMAP=all reads "C:\x.txt" as ./C:/x.txt.
         IO.Directory.CreateDirectory(IO.Path.Combine(Ui.WorkDir, "C:"))
@@ -82,7 +82,7 @@ Public Class PinyinToolTests
     End Sub
 
     <Fact>
-    Public Sub J22_FilterExportAndBackToMainList()
+    Public Sub FilterExportAndBackToMainList()
         Dim t = Open()
         ' With no category checked the names are only entered.
         Ui.Run(Sub()
@@ -137,7 +137,7 @@ Public Class PinyinToolTests
     End Sub
 
     <Fact>
-    Public Sub J22_SideMenuSwitchesPages()
+    Public Sub SideMenuSwitchesPages()
         Dim t = Open()
         Ui.Run(Sub() Ui.Click(t.Label48))
         Assert.Equal(1, Ui.Get(Function() t.TabControl1.SelectedIndex))
@@ -150,7 +150,7 @@ Public Class PinyinToolTests
     End Sub
 
     <Fact>
-    Public Sub J22_ParsesThe360AndSogouFormats()
+    Public Sub ParsesThe360AndSogouFormats()
         ' A non-member never reaches row 1000, where the pinyin query turns to these services.
         Dim t = Open()
         Dim got = Ui.Get(Function()

@@ -38,7 +38,7 @@ Public Class QueryTests
     End Function
 
     <Fact>
-    Public Sub J4_BaiduIndexedPages()
+    Public Sub BaiduIndexedPages()
         Query("1", "dianzi88.com", "meishi.com", "qwzxk.com", "nothere77.com", "9527.cn")
         Assert.Equal({"12300", "980000", "X", "X", "1900"}, Results(3))
         ' The boxes left unticked are marked on the first row only.
@@ -47,33 +47,33 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub J5_BaiduBacklinks()
+    Public Sub BaiduBacklinks()
         Query("2", "dianzi88.com", "meishi.com", "qwzxk.com", "nothere77.net", "kaixin.org")
         Assert.Equal({"4560", "120000", "X", "X", "780"}, Results(4))
     End Sub
 
     <Fact>
-    Public Sub J6_Weight()
+    Public Sub Weight()
         Query("3", "dianzi88.com", "meishi.com", "88168.com", "ke-ji.com", "qwzxk.com", "nothere77.com", "shoujiwang.cn")
         Assert.Equal({"3", "5", "1", "0", "X", "X", "3"}, Results(5))
     End Sub
 
     <Fact>
-    Public Sub J7_PageRank()
+    Public Sub PageRank()
         Query("4", "dianzi88.com", "meishi.com", "kaixin.org", "qwzxk.com", "nothere77.com")
         ' A name without a rank gets an empty answer, which the program shows as 0.
         Assert.Equal({"4", "6", "3", "0", "0"}, Results(6))
     End Sub
 
     <Fact>
-    Public Sub J8_IcpFiling()
+    Public Sub IcpFiling()
         ' jiajuwang.com's number has a 4 followed by 3 and then a 4, the digits fanyi shortens most.
         Query("5", "dianzi88.com", "88168.com", "haoyun.com", "jiajuwang.com", "9527.cn", "qwzxk.com")
         Assert.Equal({"(企业）京icp备11020345号", "(个人）粤icp备44056789号", "(个人）苏icp备10023456号", "(企业）鲁icp备37043456号", "(个人）京icp备10098765号", "无"}, Results(7))
     End Sub
 
     <Fact>
-    Public Sub J9_RegistrationByWhois()
+    Public Sub RegistrationByWhois()
         ' .com/.net go through kz, .cn/.org through cnkz (4 s a row); every row is answered.
         Query("7", "meishi.com", "dianzi88.com", "qwzxk.com", "nothere77.net", "9527.cn", "kkmm.cn", "kaixin.org", "zhongguo88.cn", "zzqq.org")
         Assert.Equal({"已在（GoDaddy）注册", "已在（GoDaddy）注册", "可注册", "可注册", "已在（易名中国）注册", "可注册", "已在（中国万网）注册", "已在（中国万网）注册", "可注册"}, Results(8, 5000))
@@ -89,7 +89,7 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub J10_StopAndRestart()
+    Public Sub StopAndRestart()
         ' PageRank goes row by row (0.5 s a row), so the query is still running when the clicks are
         ' read.
         Prepare("47", {"dianzi88.com", "qwzxk.com", "webtop.net", "kkmm.cn"})
@@ -110,7 +110,7 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub J10_NonMemberStopsAfterTenRows()
+    Public Sub NonMemberStopsAfterTenRows()
         Query("123457", "dianzi88.com", "88168.com", "lvyouwang.com", "haoyun.com", "kaifangwang.com", "ke-ji.com",
               "webtop.net", "5173k.net", "shangcheng.net", "520520.com", "zhaopin.com", "fangchan.net",
               "xinwen123.com", "hotelx.com", "meishi.com", "shouji.net")

@@ -1,6 +1,6 @@
 Public Class StartTests
     <Fact>
-    Public Sub J1_StartWritesDataTxtSignsInAndEnablesQuery()
+    Public Sub StartWritesDataTxtSignsInAndEnablesQuery()
         Ui.Start()
         Assert.True(Ui.Get(Function() Ui.Window.kaishian.Enabled))
         Assert.Contains("[会员][][][][会员]", Ui.DataTxt())
