@@ -88,28 +88,28 @@ Partial Public Class Form1
 
     Public Sub quanza() '权重
         If zanting.Checked = True Then Exit Sub
-        Dim tsv1 As Integer = 10
-        Dim a2(tsv1) As ymquanz
-        Dim b1(tsv1) As Thread
-        Dim dfgh As Integer
+        Dim maxThreadCount As Integer = 10
+        Dim workers(maxThreadCount) As ymquanz
+        Dim threads(maxThreadCount) As Thread
+        Dim lastRow As Integer
         Dim ye As Integer
         ' The first batch starts at most 6 threads, one per row from row 0. A list shorter than 6
         ' rows gets one thread per row.
-        If ListView1.Items.Count < 6 Then dfgh = ListView1.Items.Count - 1 Else dfgh = 5
-        For ye = 0 To dfgh
-            a2(ye) = New ymquanz
-            With a2(ye)
+        If ListView1.Items.Count < 6 Then lastRow = ListView1.Items.Count - 1 Else lastRow = 5
+        For ye = 0 To lastRow
+            workers(ye) = New ymquanz
+            With workers(ye)
                 .domain = Replace(ListView1.Items(ye).SubItems(1).Text, "www.", "") & "|" & ye & "|" & ye
-                Dim gn8 As quanz3 = New quanz3
-                b1(ye) = New Thread(AddressOf gn8.w)
-                gn8.g4 = a2(ye)
-                b1(ye).Start(Me)
+                Dim starter As WeightStarter = New WeightStarter
+                threads(ye) = New Thread(AddressOf starter.Run)
+                starter.query = workers(ye)
+                threads(ye).Start(Me)
                 ' A pause set while the batch is starting stops each thread right after its start.
-                If zanting.Checked = True Then b1(ye).Abort()
+                If zanting.Checked = True Then threads(ye).Abort()
             End With
         Next
     End Sub
-    Public Sub quanzb(ByVal xxcdv As Integer)
+    Public Sub quanzb(ByVal slot As Integer)
         Try
             If zanting.Checked = True Then Exit Sub
             ' Once the shared counter is past the last row, no new thread starts. The worker waits
@@ -117,57 +117,57 @@ Partial Public Class Form1
             If quanzshu > ListView1.Items.Count - 1 Then Sleep(1000) : tingzhizhut() : Exit Sub
             Dim i As Integer
             i = quanzshu
-            Dim tsv1 As Integer = 10
-            Dim a2(tsv1) As ymquanz
-            Dim b1(tsv1) As Thread
+            Dim maxThreadCount As Integer = 10
+            Dim workers(maxThreadCount) As ymquanz
+            Dim threads(maxThreadCount) As Thread
 
             ' The slot is reused from the worker that called in. It must stay within 0..10, the
             ' bounds of these arrays.
-            a2(xxcdv) = New ymquanz
-            With a2(xxcdv)
-                .domain = Replace(ListView1.Items(i).SubItems(1).Text, "www.", "") & "|" & xxcdv & "|" & i
-                Dim gn8 As quanz3 = New quanz3
-                b1(xxcdv) = New Thread(AddressOf gn8.w)
-                gn8.g4 = a2(xxcdv)
-                b1(xxcdv).Start(Me)
-                If zanting.Checked = True Then b1(xxcdv).Abort()
+            workers(slot) = New ymquanz
+            With workers(slot)
+                .domain = Replace(ListView1.Items(i).SubItems(1).Text, "www.", "") & "|" & slot & "|" & i
+                Dim starter As WeightStarter = New WeightStarter
+                threads(slot) = New Thread(AddressOf starter.Run)
+                starter.query = workers(slot)
+                threads(slot).Start(Me)
+                If zanting.Checked = True Then threads(slot).Abort()
             End With
         Catch ex As Exception
-            Dim b1(10) As Thread
-            b1(xxcdv)?.Abort()
+            Dim threads(10) As Thread
+            threads(slot)?.Abort()
         End Try
     End Sub
 
     Public Sub baiduzsfla() '百度收录已更新时间函数
         If zanting.Checked = True Then Exit Sub
-        Dim tsv1 As Integer = 5
-        Dim a2(tsv1) As ymzonghe
-        Dim b1(tsv1) As Thread
-        Dim dfgh As Integer
+        Dim maxThreadCount As Integer = 5
+        Dim workers(maxThreadCount) As ymzonghe
+        Dim threads(maxThreadCount) As Thread
+        Dim lastRow As Integer
         Dim ye As Integer
         ' This check starts at most 5 threads, rows 0..4.
-        If ListView1.Items.Count < 5 Then dfgh = ListView1.Items.Count - 1 Else dfgh = 4
-        For ye = 0 To dfgh
-            a2(ye) = New ymzonghe
-            With a2(ye)
+        If ListView1.Items.Count < 5 Then lastRow = ListView1.Items.Count - 1 Else lastRow = 4
+        For ye = 0 To lastRow
+            workers(ye) = New ymzonghe
+            With workers(ye)
                 .bdzsflzhi = ListView1.Items(ye).SubItems(1).Text & "|" & ye & "|" & ye
-                Dim gn7 As zsflbdag3 = New zsflbdag3
-                b1(ye) = New Thread(AddressOf gn7.k)
-                gn7.k1 = a2(ye)
-                b1(ye).Start(Me)
-                If zanting.Checked = True Then b1(ye).Abort()
+                Dim starter As BacklinksStarter = New BacklinksStarter
+                threads(ye) = New Thread(AddressOf starter.Run)
+                starter.query = workers(ye)
+                threads(ye).Start(Me)
+                If zanting.Checked = True Then threads(ye).Abort()
             End With
         Next
     End Sub
-    Public Sub baiduzsflb(ByVal xxcdc As Integer, ByVal wz As String)
+    Public Sub baiduzsflb(ByVal slot As Integer, ByVal wz As String)
         Try
             If zanting.Checked = True Then Exit Sub
             If bdzsflshu > ListView1.Items.Count - 1 Then Sleep(1000) : tingzhizhut() : Exit Sub
             Dim i As Integer
             i = bdzsflshu
-            Dim tsv1 As Integer = 5
-            Dim a2(tsv1) As ymzonghe
-            Dim b1(tsv1) As Thread
+            Dim maxThreadCount As Integer = 5
+            Dim workers(maxThreadCount) As ymzonghe
+            Dim threads(maxThreadCount) As Thread
             ' Each follow-up request waits half a second before it starts.
             Thread.Sleep(500)
 
@@ -182,41 +182,41 @@ Partial Public Class Form1
             End If
 
             ' The slot must stay within 0..5, the bounds of these arrays.
-            a2(xxcdc) = New ymzonghe
-            With a2(xxcdc)
-                .bdzsflzhi = ListView1.Items(i).SubItems(1).Text & "|" & xxcdc & "|" & i
-                Dim gn7 As zsflbdag3 = New zsflbdag3
-                b1(xxcdc) = New Thread(AddressOf gn7.k)
-                gn7.k1 = a2(xxcdc)
-                b1(xxcdc).Start(Me)
-                If zanting.Checked = True Then b1(xxcdc).Abort()
+            workers(slot) = New ymzonghe
+            With workers(slot)
+                .bdzsflzhi = ListView1.Items(i).SubItems(1).Text & "|" & slot & "|" & i
+                Dim starter As BacklinksStarter = New BacklinksStarter
+                threads(slot) = New Thread(AddressOf starter.Run)
+                starter.query = workers(slot)
+                threads(slot).Start(Me)
+                If zanting.Checked = True Then threads(slot).Abort()
             End With
         Catch ex As Exception
-            Dim b1(10) As Thread
-            b1(xxcdc)?.Abort()
+            Dim threads(10) As Thread
+            threads(slot)?.Abort()
         End Try
     End Sub
 
 
     Public Sub baidua() '百度收录函数
         If zanting.Checked = True Then Exit Sub
-        Dim tsv1 As Integer = 10
-        Dim a2(tsv1) As ymzonghe
-        Dim b1(tsv1) As Thread
-        Dim dfgh As Integer
+        Dim maxThreadCount As Integer = 10
+        Dim workers(maxThreadCount) As ymzonghe
+        Dim threads(maxThreadCount) As Thread
+        Dim lastRow As Integer
         Dim ye As Integer
         ' Baidu indexing starts at most 10 threads, rows 0..9.
-        If ListView1.Items.Count < 10 Then dfgh = ListView1.Items.Count - 1 Else dfgh = 9
-        For ye = 0 To dfgh
-            a2(ye) = New ymzonghe
-            With a2(ye)
+        If ListView1.Items.Count < 10 Then lastRow = ListView1.Items.Count - 1 Else lastRow = 9
+        For ye = 0 To lastRow
+            workers(ye) = New ymzonghe
+            With workers(ye)
                 .baiduzhi = ListView1.Items(ye).SubItems(1).Text & "|" & ye & "|" & ye
-                Dim gn2 As baidu5 = New baidu5
-                b1(ye) = New Thread(AddressOf gn2.r)
-                gn2.s = a2(ye)  '百度收录
+                Dim starter As IndexedPagesStarter = New IndexedPagesStarter
+                threads(ye) = New Thread(AddressOf starter.Run)
+                starter.query = workers(ye)  '百度收录
                 ' The form itself is passed as the thread argument.
-                b1(ye).Start(Me)
-                If zanting.Checked = True Then b1(ye).Abort()
+                threads(ye).Start(Me)
+                If zanting.Checked = True Then threads(ye).Abort()
             End With
         Next
     End Sub

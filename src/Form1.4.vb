@@ -5,15 +5,15 @@ Partial Public Class Form1
     Private ad As Integer
     Private ae As Integer
 
-    Sub baidub(ByVal xxcd As Integer)
+    Sub baidub(ByVal slot As Integer)
         If zanting.Checked = True Then GoTo tz '进入内层循环前先判断一下
         ' Module1.baidushu is only read here; once it passes the last row, every call ends in
         ' tingzhizhut.
         If Module1.baidushu > (ListView1.Items.Count - 1) Then GoTo tz
         Dim y As Integer = Module1.baidushu
         Dim maxThreadCount As Integer = 10   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'
-        Dim adrb(maxThreadCount) As ymzonghe   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量''
-        Dim thr(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
+        Dim workers(maxThreadCount) As ymzonghe   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量''
+        Dim threads(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
         Try
             ' Right of the row index matches every 200th row from 200 on, e.g. 200, 1400 or 3000
             ' ("000"); rows 0 and 20 never match.
@@ -27,17 +27,17 @@ Partial Public Class Form1
                 Thread.Sleep(30000)
                 ad = 0
             End If
-            adrb(xxcd) = New ymzonghe
-            adrb(xxcd).baiduzhi = ((Me.ListView1.Items(y).SubItems(1).Text) & "|" & xxcd & "|" & y)
-            thr(xxcd) = New Thread(AddressOf adrb(xxcd).baiducxb)
-            thr(xxcd).Start(Me)
+            workers(slot) = New ymzonghe
+            workers(slot).baiduzhi = ((Me.ListView1.Items(y).SubItems(1).Text) & "|" & slot & "|" & y)
+            threads(slot) = New Thread(AddressOf workers(slot).baiducxb)
+            threads(slot).Start(Me)
             ' Pause is checked again right after Start, so a thread started while the box is
             ' ticked is aborted at once.
             If zanting.Checked = True Then
-                thr(xxcd).Abort()
+                threads(slot).Abort()
             End If
         Catch
-            thr(xxcd)?.Abort()
+            threads(slot)?.Abort()
         End Try
         Exit Sub
 ' Every early exit comes here: pause ticked or the row cursor past the last row.
@@ -47,8 +47,8 @@ tz:
     Sub beiana()
         If zanting.Checked = True Then Exit Sub '进入内层循环前先判断一下
         Dim maxThreadCount As Integer = 5   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'
-        Dim adrb(maxThreadCount) As ymbeian   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
-        Dim thr(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
+        Dim workers(maxThreadCount) As ymbeian   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
+        Dim threads(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
         Dim wu As Integer
         ' wu is the smaller of the row count and 5, minus one: 3 rows start slots 0 to 2, 8 rows
         ' start 0 to 4, and an empty list starts none.
@@ -59,32 +59,32 @@ tz:
         End If
 
         For x As Integer = 0 To (wu)
-            adrb(x) = New ymbeian
-            adrb(x).domain = (Replace(Me.ListView1.Items(x).SubItems(1).Text, "www.", "", 1, -1)) & "|" & x & "|" & x
-            thr(x) = New Thread(AddressOf adrb(x).beianjg)
-            thr(x).Start(Me)
+            workers(x) = New ymbeian
+            workers(x).domain = (Replace(Me.ListView1.Items(x).SubItems(1).Text, "www.", "", 1, -1)) & "|" & x & "|" & x
+            threads(x) = New Thread(AddressOf workers(x).beianjg)
+            threads(x).Start(Me)
             If zanting.Checked = True Then
-                thr(x).Abort()
+                threads(x).Abort()
             End If
         Next
     End Sub
-    Sub beianb(ByVal xxc As Integer)
+    Sub beianb(ByVal slot As Integer)
         If zanting.Checked = True Then GoTo tz
         Dim maxThreadCount As Integer = 5   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'
-        Dim adrb(maxThreadCount) As ymbeian   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
-        Dim thr(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
+        Dim workers(maxThreadCount) As ymbeian   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
+        Dim threads(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
         If (beianshu > (ListView1.Items.Count - 1)) Then GoTo tz
         Dim x As Integer = beianshu
         Try
-            adrb(xxc) = New ymbeian
-            adrb(xxc).domain = (Replace(Me.ListView1.Items(x).SubItems(1).Text, "www.", "", 1, -1)) & "|" & xxc & "|" & x
-            thr(xxc) = New Thread(AddressOf adrb(xxc).beianjg)
-            thr(xxc).Start(Me)
+            workers(slot) = New ymbeian
+            workers(slot).domain = (Replace(Me.ListView1.Items(x).SubItems(1).Text, "www.", "", 1, -1)) & "|" & slot & "|" & x
+            threads(slot) = New Thread(AddressOf workers(slot).beianjg)
+            threads(slot).Start(Me)
             If zanting.Checked = True Then
-                thr(xxc).Abort()
+                threads(slot).Abort()
             End If
         Catch
-            thr(xxc)?.Abort()
+            threads(slot)?.Abort()
         End Try
         Exit Sub
 tz:
@@ -95,37 +95,37 @@ tz:
     Sub przhia()
         If zanting.Checked = True Then Exit Sub '进入内层循环前先判断一下
         Dim maxThreadCount As Integer = 5   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
-        Dim adrb(maxThreadCount) As ympr   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量''
-        Dim thr(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量''
+        Dim workers(maxThreadCount) As ympr   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量''
+        Dim threads(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量''
         ' Only row 0 gets a worker here.
         For x As Integer = 0 To 0
-            adrb(x) = New ympr
-            adrb(x).domain = (Me.ListView1.Items(x).SubItems(1).Text) & "|" & x & "|" & x
-            thr(x) = New Thread(AddressOf adrb(x).prjg)    ''类中的方法名'
-            thr(x).Start(Me)
+            workers(x) = New ympr
+            workers(x).domain = (Me.ListView1.Items(x).SubItems(1).Text) & "|" & x & "|" & x
+            threads(x) = New Thread(AddressOf workers(x).prjg)    ''类中的方法名'
+            threads(x).Start(Me)
             If zanting.Checked = True Then
-                thr(x).Abort()
+                threads(x).Abort()
             End If
         Next
     End Sub
-    Sub przhib(ByVal xxc As Integer)
+    Sub przhib(ByVal slot As Integer)
         If zanting.Checked = True Then GoTo tz
         If Module1.prshu > (ListView1.Items.Count - 1) Then GoTo tz
         Dim maxThreadCount As Integer = 5   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'
-        Dim adrb(maxThreadCount) As ympr   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量''
-        Dim thr(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量''
+        Dim workers(maxThreadCount) As ympr   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量''
+        Dim threads(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量''
         Try
-            adrb(xxc) = New ympr
-            adrb(xxc).domain = (Me.ListView1.Items(prshu).SubItems(1).Text) & "|" & xxc & "|" & prshu
+            workers(slot) = New ympr
+            workers(slot).domain = (Me.ListView1.Items(prshu).SubItems(1).Text) & "|" & slot & "|" & prshu
             ' Waits 500 ms on the caller's thread before each start, spacing out the queries.
             Thread.Sleep(500)
-            thr(xxc) = New Thread(AddressOf adrb(xxc).prjg)    ''类中的方法名'
-            thr(xxc).Start(Me)
+            threads(slot) = New Thread(AddressOf workers(slot).prjg)    ''类中的方法名'
+            threads(slot).Start(Me)
             If zanting.Checked = True Then
-                thr(xxc).Abort()
+                threads(slot).Abort()
             End If
         Catch
-            thr(xxc)?.Abort()
+            threads(slot)?.Abort()
         End Try
         Exit Sub
 tz:
@@ -137,19 +137,19 @@ tz:
         If ListView1.Items.Count < 1 Then Exit Sub
         Dim y As Integer
         Dim maxThreadCount As Integer = 15   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'
-        Dim adrb(maxThreadCount) As ymzhuce    ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
-        Dim thr(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
+        Dim workers(maxThreadCount) As ymzhuce    ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
+        Dim threads(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
         ' Slot 11 starts the one .cn/.org/.info chain (cnkaishi, then cnkz) at row xzzz; slots 0
         ' to 10 of the loop below start the kz chain.
         For z = 11 To 11
-            adrb(z) = New ymzhuce
+            workers(z) = New ymzhuce
 
-            adrb(z).domain = (Replace(Me.ListView1.Items(xzzz).SubItems(1).Text, "www.", "", 1, -1)) & "|" & z & "|" & xzzz
+            workers(z).domain = (Replace(Me.ListView1.Items(xzzz).SubItems(1).Text, "www.", "", 1, -1)) & "|" & z & "|" & xzzz
 
-            thr(z) = New Thread(AddressOf adrb(z).cnkaishi)
-            thr(z).Start(Me)
+            threads(z) = New Thread(AddressOf workers(z).cnkaishi)
+            threads(z).Start(Me)
             If zanting.Checked = True Then
-                thr(z).Abort()
+                threads(z).Abort()
             End If
         Next
 
@@ -168,25 +168,25 @@ tz:
         End If
         For x As Integer = 0 To (wu)
 
-            adrb(x) = New ymzhuce
+            workers(x) = New ymzhuce
 
-            adrb(x).domain = (Replace(Me.ListView1.Items(x).SubItems(1).Text, "www.", "", 1, -1)) & "|" & x & "|" & x
+            workers(x).domain = (Replace(Me.ListView1.Items(x).SubItems(1).Text, "www.", "", 1, -1)) & "|" & x & "|" & x
 
-            thr(x) = New Thread(AddressOf adrb(x).comkaishi)
-            thr(x).Start(Me)
+            threads(x) = New Thread(AddressOf workers(x).comkaishi)
+            threads(x).Start(Me)
             If zanting.Checked = True Then
-                thr(x).Abort()
+                threads(x).Abort()
             End If
         Next
     End Sub
-    Sub kz(ByVal xxc As Integer)
+    Sub kz(ByVal slot As Integer)
         If zanting.Checked = True Then GoTo tz
         Do
 2000:       If (count > (ListView1.Items.Count - 1)) Then GoTo tz
             Dim y As Integer = count
             Dim maxThreadCount As Integer = 10   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'
-            Dim adrb(maxThreadCount) As ymzhuce   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
-            Dim thr(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
+            Dim workers(maxThreadCount) As ymzhuce   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
+            Dim threads(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
 
             Try
                 If zanting.Checked = True Then GoTo tz
@@ -201,23 +201,23 @@ tz:
                 ' Column 8 is the registration-status column; it shows this text until the worker
                 ' writes its result.
                 zhuxian(Sub() ListView1.Items(y).SubItems(8).Text = "准备查询")
-                adrb(xxc) = New ymzhuce
-                adrb(xxc).domain = (Replace(ListView1.Items(y).SubItems(1).Text, "www.", "", 1, -1)) & "|" & xxc & "|" & y
+                workers(slot) = New ymzhuce
+                workers(slot).domain = (Replace(ListView1.Items(y).SubItems(1).Text, "www.", "", 1, -1)) & "|" & slot & "|" & y
                 Thread.Sleep(1000)
-                thr(xxc) = New Thread(AddressOf adrb(xxc).comkaishi)
-                thr(xxc).Start(Me)
+                threads(slot) = New Thread(AddressOf workers(slot).comkaishi)
+                threads(slot).Start(Me)
                 If zanting.Checked = True Then
-                    thr(xxc).Abort()
+                    threads(slot).Abort()
                 End If
             Catch
                 ' If the start fails, the same row is retried once with a new worker.
-                adrb(xxc) = New ymzhuce
-                adrb(xxc).domain = (Replace(ListView1.Items(y).SubItems(1).Text, "www.", "", 1, -1)) & "|" & xxc & "|" & y
+                workers(slot) = New ymzhuce
+                workers(slot).domain = (Replace(ListView1.Items(y).SubItems(1).Text, "www.", "", 1, -1)) & "|" & slot & "|" & y
                 Thread.Sleep(1000)
-                thr(xxc) = New Thread(AddressOf adrb(xxc).comkaishi)
-                thr(xxc).Start(Me)
+                threads(slot) = New Thread(AddressOf workers(slot).comkaishi)
+                threads(slot).Start(Me)
                 If zanting.Checked = True Then
-                    thr(xxc).Abort()
+                    threads(slot).Abort()
                 End If
             End Try
             ' At most one worker is started per call; the loop only repeats to skip rows.
@@ -227,14 +227,14 @@ tz:
 tz:
 1000:   tingzhizhut()
     End Sub
-    Sub cnkz(ByVal xxc As Integer)
+    Sub cnkz(ByVal slot As Integer)
         If zanting.Checked = True Then GoTo tz
         Do
 2000:       If ListView1.Items.Count < 0 Or cxshu > (ListView1.Items.Count - 1) Then GoTo tz
             Dim y As Integer = cxshu
             Dim maxThreadCount As Integer = 15   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'
-            Dim adrb(maxThreadCount) As ymzhuce   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
-            Dim thr(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
+            Dim workers(maxThreadCount) As ymzhuce   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量
+            Dim threads(maxThreadCount) As Thread   ''X值为：显式多线程的数量加1，你会写几个多线程就设置几个数量'''
 
             Try
                 If zanting.Checked = True Then GoTo tz
@@ -245,17 +245,17 @@ tz:
                     Continue Do
                 End If
                 zhuxian(Sub() ListView1.Items(y).SubItems(8).Text = "准备查询")
-                adrb(xxc) = New ymzhuce
-                adrb(xxc).domain = (Replace(ListView1.Items(y).SubItems(1).Text, "www.", "", 1, -1)) & "|" & xxc & "|" & y
+                workers(slot) = New ymzhuce
+                workers(slot).domain = (Replace(ListView1.Items(y).SubItems(1).Text, "www.", "", 1, -1)) & "|" & slot & "|" & y
                 ' These rows wait 4000 ms before each start, against 1000 ms in kz.
                 Thread.Sleep(4000)
-                thr(xxc) = New Thread(AddressOf adrb(xxc).cnkaishi)
-                thr(xxc).Start(Me)
+                threads(slot) = New Thread(AddressOf workers(slot).cnkaishi)
+                threads(slot).Start(Me)
                 If zanting.Checked = True Then
-                    thr(xxc).Abort()
+                    threads(slot).Abort()
                 End If
             Catch
-                thr(xxc)?.Abort()
+                threads(slot)?.Abort()
 
             End Try
             Exit Do
@@ -377,57 +377,57 @@ tz:
         Module1.ReleaseCapture()
         ' Windows captured the mouse for the picture box on the press, so the capture is released
         ' first; otherwise the window-move loop started by the next message does not run.
-        Module1.SendMessage(CInt(Me.Handle.ToInt64), WM_NCLBUTTONDOWN, 2, 0)
+        Module1.SendMessage(CInt(Me.Handle.ToInt64), WM_NCLBUTTONDOWN, HTCAPTION, 0)
     End Sub
     Private Sub dainji_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles zuopifu.MouseMove, zuodenglv.MouseMove, zuowenti.MouseMove, zuoyuying.MouseMove, zuozuixiao.MouseMove, zuoguanbi.MouseMove, zuogw.MouseMove
         ' Every handled source is a Label, so the cast holds; the close label turns red and the
         ' others light blue.
-        Dim aaa As Label = CType(sender, Label)
+        Dim hovered As Label = CType(sender, Label)
 
-        If aaa.Name = "zuoguanbi" Then
+        If hovered.Name = "zuoguanbi" Then
             zuoguanbi.BackColor = Color.Red
         End If
-        If aaa.Name = "zuozuixiao" Then
+        If hovered.Name = "zuozuixiao" Then
             zuozuixiao.BackColor = Color.PowderBlue
         End If
-        If aaa.Name = "zuodenglv" Then
+        If hovered.Name = "zuodenglv" Then
             zuodenglv.BackColor = Color.PowderBlue
         End If
-        If aaa.Name = "zuoyuying" Then
+        If hovered.Name = "zuoyuying" Then
             zuoyuying.BackColor = Color.PowderBlue
         End If
-        If aaa.Name = "zuowenti" Then
+        If hovered.Name = "zuowenti" Then
             zuowenti.BackColor = Color.PowderBlue
         End If
-        If aaa.Name = "zuopifu" Then
+        If hovered.Name = "zuopifu" Then
             zuopifu.BackColor = Color.PowderBlue
         End If
-        If aaa.Name = "zuogw" Then
+        If hovered.Name = "zuogw" Then
             zuogw.BackColor = Color.PowderBlue
         End If
 
     End Sub
     Private Sub dainji_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles zuopifu.MouseLeave, zuodenglv.MouseLeave, zuowenti.MouseLeave, zuoyuying.MouseLeave, zuozuixiao.MouseLeave, zuoguanbi.MouseLeave, zuogw.MouseLeave
-        Dim aaa As Label = CType(sender, Label)
-        If aaa.Name = "zuoguanbi" Then
+        Dim hovered As Label = CType(sender, Label)
+        If hovered.Name = "zuoguanbi" Then
             zuoguanbi.BackColor = Color.Transparent
         End If
-        If aaa.Name = "zuozuixiao" Then
+        If hovered.Name = "zuozuixiao" Then
             zuozuixiao.BackColor = Color.Transparent
         End If
-        If aaa.Name = "zuodenglv" Then
+        If hovered.Name = "zuodenglv" Then
             zuodenglv.BackColor = Color.Transparent
         End If
-        If aaa.Name = "zuoyuying" Then
+        If hovered.Name = "zuoyuying" Then
             zuoyuying.BackColor = Color.Transparent
         End If
-        If aaa.Name = "zuowenti" Then
+        If hovered.Name = "zuowenti" Then
             zuowenti.BackColor = Color.Transparent
         End If
-        If aaa.Name = "zuopifu" Then
+        If hovered.Name = "zuopifu" Then
             zuopifu.BackColor = Color.Transparent
         End If
-        If aaa.Name = "zuogw" Then
+        If hovered.Name = "zuogw" Then
             zuogw.BackColor = Color.Transparent
         End If
     End Sub

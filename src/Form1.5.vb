@@ -98,7 +98,7 @@ Partial Public Class Form1
                 Dim fs As New FileStream(sfile(0), FileMode.Open)
                 Dim sr As New StreamReader(fs)
                 Dim srztw As String = ""
-                srztw = sr.ReadToEnd.ToString
+                srztw = sr.ReadToEnd
                 sr.Close()
                 fs.Close()
                 huoqutxt(srztw, 0)
@@ -310,11 +310,11 @@ xiayige:
                 Else
                     Dim daxiao As String = "0"
                     If Dir("update.exe") <> "" Then
-                        Dim eee As FileInfo = FileIO.FileSystem.GetFileInfo("update.exe") '用来获取文件的信息
-                        If eee.Exists Then
-                            daxiao = CInt(eee.Length)
+                        Dim updateFile As FileInfo = FileIO.FileSystem.GetFileInfo("update.exe") '用来获取文件的信息
+                        If updateFile.Exists Then
+                            daxiao = CInt(updateFile.Length)
                         End If
-                        eee = Nothing
+                        updateFile = Nothing
                         If Val(daxiao) > 100 Then
                             If MessageBox.Show("下载完成，确定更新？", "", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                                 Shell("update.exe")

@@ -153,8 +153,6 @@ Partial Public Class Form1
                     If InStr(ComboBox2.Text, "转到拼音域名检测") = 0 Then Exit Sub
                 End If
                 If ListView1.Items.Count > 0 Then
-                    Dim kkk As New Form2
-                    kkk.TopLevel = False
                     ' The form's panel is hosted inside Panel11, and kshi() runs only while its
                     ' list is still empty.
                     Me.Panel11.Controls.Add(Form2.Panel1)
@@ -167,8 +165,8 @@ Partial Public Class Form1
                     tb1.SelectedIndex = 1
                     Form2.ListView1.Items.Clear()
                     For ii1 As Integer = 0 To ListView1.Items.Count - 1
-                        Dim iiii As New ListViewItem
-                        With iiii
+                        Dim item As New ListViewItem
+                        With item
                             ' The row number is Count + 1, read before the item is added, so
                             ' numbering starts at 1.
                             .Text = Form2.ListView1.Items.Count + 1
@@ -181,7 +179,7 @@ Partial Public Class Form1
                             .SubItems.Add(".")
 
                         End With
-                        Form2.ListView1.Items.Add(iiii)
+                        Form2.ListView1.Items.Add(item)
                     Next
                 Else
                     MsgBox("没有可转出的域名！[查询框中为空]请先添加")

@@ -9,32 +9,32 @@ Partial Public Class Form1
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
         If caijiymshu = 1 Then
             If InStr(caijiymsj, vbCrLf) <> 0 Then
-                Dim aaaa() As String = Split(caijiymsj, vbCrLf)
+                Dim lines() As String = Split(caijiymsj, vbCrLf)
                 ' Starts at index 1, so the first line of a mode-1 batch is never added.
-                For ii As Integer = 1 To UBound(aaaa)
-                    If InStr(aaaa(ii), ".") = 0 Then
+                For ii As Integer = 1 To UBound(lines)
+                    If InStr(lines(ii), ".") = 0 Then
                     Else
-                        Dim cccc As Integer = 0
-                        If InStr(aaaa(ii), ".") <> 0 Then
+                        Dim nameLength As Integer = 0
+                        If InStr(lines(ii), ".") <> 0 Then
                             ' Length is the text before the first dot. An ellipsis is removed and
                             ' counted back as 3, e.g. "abc...xyz.com" gives "abcxyz", so 6 + 3 =
                             ' 9.
-                            If InStr(aaaa(ii), "...") <> 0 Then
-                                Dim ccc() As String = Split(Replace(aaaa(ii), "...", ""), ".")
-                                cccc = Len(Trim(ccc(0))) + 3
+                            If InStr(lines(ii), "...") <> 0 Then
+                                Dim parts() As String = Split(Replace(lines(ii), "...", ""), ".")
+                                nameLength = Len(Trim(parts(0))) + 3
                             Else
-                                Dim ccc() As String = Split(aaaa(ii), ".")
-                                cccc = Len(Trim(ccc(0)))
+                                Dim parts() As String = Split(lines(ii), ".")
+                                nameLength = Len(Trim(parts(0)))
                             End If
                         Else
-                            cccc = Len(Trim(aaaa(ii)))
+                            nameLength = Len(Trim(lines(ii)))
                         End If
 
                         Dim MLvii As New ListViewItem
                         With MLvii
                             .Text = ListView1.Items.Count + 1
-                            .SubItems.Add(aaaa(ii))
-                            .SubItems.Add(cccc)
+                            .SubItems.Add(lines(ii))
+                            .SubItems.Add(nameLength)
                             .SubItems.Add("")
                             .SubItems.Add("")
                             .SubItems.Add("")
@@ -51,51 +51,51 @@ Partial Public Class Form1
                 Next
             End If
         ElseIf caijiymshu = 2 Then
-            Dim iiiii() As String = Split(caijiymsj, vbCrLf)
+            Dim lines() As String = Split(caijiymsj, vbCrLf)
             Dim domai As String = ""
-            For ii As Integer = 0 To UBound(iiiii)
+            For ii As Integer = 0 To UBound(lines)
                 ' A line is kept only if it has a dot and all five labels. Any missing label drops
                 ' the whole line.
-                If InStr(iiiii(ii), ".") = 0 Or InStr(iiiii(ii), "百度权重") = 0 Or InStr(iiiii(ii), "域名备案") = 0 Or InStr(iiiii(ii), "百度收录") = 0 Or InStr(iiiii(ii), "真实外链") = 0 Or InStr(iiiii(ii), "GooglePR") = 0 Then
+                If InStr(lines(ii), ".") = 0 Or InStr(lines(ii), "百度权重") = 0 Or InStr(lines(ii), "域名备案") = 0 Or InStr(lines(ii), "百度收录") = 0 Or InStr(lines(ii), "真实外链") = 0 Or InStr(lines(ii), "GooglePR") = 0 Then
                 Else
                     ' Each prefix must match exactly, including its colon, or the label stays in
                     ' the field text.
-                    domai = Replace(iiiii(ii), "域名备案:", "")
+                    domai = Replace(lines(ii), "域名备案:", "")
                     domai = Replace(domai, "真实外链：", "")
                     domai = Replace(domai, "GooglePR：", "")
                     domai = Replace(domai, "百度权重：", "")
                     domai = Replace(domai, "百度收录：", "")
-                    Dim iiyyy() As String = Split(domai, "|---|")
+                    Dim fields() As String = Split(domai, "|---|")
                     ' Fields 0 to 5 are read below, so an accepted record must split into 6 or 7
                     ' fields.
-                    If UBound(iiyyy) >= 5 And UBound(iiyyy) <= 6 Then
+                    If UBound(fields) >= 5 And UBound(fields) <= 6 Then
                         ' Or here acts on the two InStr positions, so the test passes when field 1
                         ' holds either "|" or "备案".
-                        If (InStr(iiyyy(1), "|") Or InStr(iiyyy(1), "备案")) <> 0 Then
-                            Dim bbbbb As Integer = 0
+                        If (InStr(fields(1), "|") Or InStr(fields(1), "备案")) <> 0 Then
+                            Dim nameLength As Integer = 0
                             ' Length is measured on the raw line, not on field 0, so it counts
                             ' whatever precedes the line's first dot.
-                            If InStr(iiiii(ii), ".") <> 0 Then
-                                If InStr(iiiii(ii), "...") <> 0 Then
-                                    Dim ccc() As String = Split(Replace(iiiii(ii), "...", ""), ".")
-                                    bbbbb = Len(Trim(ccc(0))) + 3
+                            If InStr(lines(ii), ".") <> 0 Then
+                                If InStr(lines(ii), "...") <> 0 Then
+                                    Dim parts() As String = Split(Replace(lines(ii), "...", ""), ".")
+                                    nameLength = Len(Trim(parts(0))) + 3
                                 Else
-                                    Dim ccc() As String = Split(iiiii(ii), ".")
-                                    bbbbb = Len(Trim(ccc(0)))
+                                    Dim parts() As String = Split(lines(ii), ".")
+                                    nameLength = Len(Trim(parts(0)))
                                 End If
                             Else
-                                bbbbb = Len(Trim(iiiii(ii)))
+                                nameLength = Len(Trim(lines(ii)))
                             End If
                             Dim MLvii As New ListViewItem
                             With MLvii
                                 .Text = ListView1.Items.Count + 1
-                                .SubItems.Add(iiyyy(0))
-                                .SubItems.Add(bbbbb)
-                                .SubItems.Add(iiyyy(3))
-                                .SubItems.Add(iiyyy(2))
-                                .SubItems.Add(iiyyy(5))
-                                .SubItems.Add(iiyyy(4))
-                                .SubItems.Add(iiyyy(1))
+                                .SubItems.Add(fields(0))
+                                .SubItems.Add(nameLength)
+                                .SubItems.Add(fields(3))
+                                .SubItems.Add(fields(2))
+                                .SubItems.Add(fields(5))
+                                .SubItems.Add(fields(4))
+                                .SubItems.Add(fields(1))
                                 .SubItems.Add("..")
                                 .SubItems.Add("..")
                                 .SubItems.Add(shijian1 & "凌晨")

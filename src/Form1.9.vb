@@ -205,8 +205,6 @@ Partial Public Class Form1
         If tb1.SelectedIndex = 3 Then
             WebBrowser1.Navigate("http://%77%77%77%2e%63%61%6f%67%65%6e%6c%2e%63%6f%6d/%63%67%72%6a/%72%6a%68%74/%67%75%6f%71%69%79%75%6d%69%6e%67/%67%71%79%6d%6a%63%2e%68%74%6d%6c")
         ElseIf tb1.SelectedIndex = 1 Then
-            Dim Ftis As New Form2
-            Ftis.TopLevel = False
             Panel11.Controls.Add(Form2.Panel1)
             If Form2.ListView1.Items.Count < 1 Then
                 Form2.kshi()

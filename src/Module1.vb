@@ -100,7 +100,7 @@ Module Module1
                                   FileMode.Open)
             Dim sr As StreamReader
             sr = New StreamReader(file)
-            Dim display As String = sr.ReadToEnd.ToString
+            Dim display As String = sr.ReadToEnd
             sr.Close()
             file.Close()
             ym1 = Split(display, vbCrLf)
@@ -1044,7 +1044,7 @@ next1:
             file = New FileStream(weizhi, FileMode.Open)
             Dim sr As StreamReader
             sr = New StreamReader(file, System.Text.Encoding.Default)
-            display = sr.ReadToEnd.ToString
+            display = sr.ReadToEnd
             sr.Close()
             file.Close()
         End If

@@ -249,21 +249,21 @@ Module youjianf
 End Module
 
 ''' <summary>
-''' Thread starter for the Baidu indexed-pages query: baidua starts r on a thread with the form.
+''' Thread starter for the Baidu indexed-pages query: baidua starts Run on a thread with the form.
 ''' </summary>
-Public Class baidu5
-    Public s As ymzonghe
-    Public Sub r(ByVal jgcd As Form1)
-        s.baiducxb(jgcd)
+Public Class IndexedPagesStarter
+    Public query As ymzonghe
+    Public Sub Run(ByVal jgcd As Form1)
+        query.baiducxb(jgcd)
     End Sub
 End Class
 
 ''' <summary>
-''' Thread starter for the Baidu backlinks query: baiduzsfla and baiduzsflb start k on a thread.
+''' Thread starter for the Baidu backlinks query: baiduzsfla and baiduzsflb start Run on a thread.
 ''' </summary>
-Public Class zsflbdag3
-    Public k1 As ymzonghe
-    Public Sub k(ByVal jgcd As Form1)
-        k1.bdzsfla(jgcd)
+Public Class BacklinksStarter
+    Public query As ymzonghe
+    Public Sub Run(ByVal jgcd As Form1)
+        query.bdzsfla(jgcd)
     End Sub
 End Class

@@ -174,7 +174,6 @@ Public Class ympr
     End Function
 
     Function prjg(ByVal jg As Form1)
-        Dim jg1 As Integer
         Dim jg2 As String()
         Dim id As Integer
         Dim index As Integer
@@ -204,7 +203,6 @@ Public Class ympr
             prshu = prshu + 1
             jg.przhib(id)
         End Try
-        jg1 = 1000
         prjg = ""
     End Function
 End Class

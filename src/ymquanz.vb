@@ -770,11 +770,11 @@ NBSD:
 End Class
 
 ''' <summary>
-''' Thread starter for the weight query: quanza and quanzb start w on a thread with the form.
+''' Thread starter for the weight query: quanza and quanzb start Run on a thread with the form.
 ''' </summary>
-Public Class quanz3
-    Public g4 As ymquanz
-    Public Sub w(ByVal jgcd As Form1)
-        g4.beianjgv(jgcd)
+Public Class WeightStarter
+    Public query As ymquanz
+    Public Sub Run(ByVal jgcd As Form1)
+        query.beianjgv(jgcd)
     End Sub
 End Class

@@ -315,7 +315,6 @@ Public Class ymzhuce
     End Function
 
     Public Function GetInfoServer(ByVal queryTxt As String) As String
-        Dim whoisInfos() As String
         Dim date1() As String
         Dim date2() As String
         Dim date3() As String
@@ -330,7 +329,6 @@ Public Class ymzhuce
         Dim queryTxt2 As String
         Dim kuaizhao As String
         Dim nian1, nian2 As String
-        Dim regtime2 As Integer
 
         ' Some servers say "registration date". Mapping it to "creation date" lets one parser read
         ' both forms.
