@@ -59,6 +59,10 @@ Public Module Ui
                 Window.ListView2.Items.Clear()
                 Window.kaishian.Text = "开 始 查 询"
                 Window.tb1.SelectedIndex = 0
+                ' The collector's page reads data.txt again when it is next chosen; the new-rule
+                ' button leaves the must-contain filter as it was.
+                Window.TabControl1.SelectedIndex = 0
+                Window.caiji7.Text = ""
             End Sub)
         Answers.Clear()
         SyncLock Messages
