@@ -19,6 +19,18 @@ Public Class ymzhuce
     Public Sub New()
         whoisTable = New Hashtable
     End Sub
+    ''' <summary>Shows row xh as free to register: 可注册, and 0天 in both day columns, in red.</summary>
+    Private Sub kezhuce(ByVal css As Form1, ByVal xh As Integer)
+        css.zhuxian(Sub()
+                        css.ListView1.Items(xh).SubItems(8).Text = "可注册"
+                        css.ListView1.Items(xh).SubItems(9).Text = "0天"
+                        css.ListView1.Items(xh).SubItems(10).Text = "0天"
+                        css.ListView1.Items(xh).SubItems(8).ForeColor = Color.Red
+                        css.ListView1.Items(xh).SubItems(9).ForeColor = Color.Red
+                        css.ListView1.Items(xh).SubItems(10).ForeColor = Color.Red
+                    End Sub)
+    End Sub
+
     Private Function doWhoisQuery(ByVal domain As String, ByVal ymip As String) As String
         Dim queryReturn As String = Nothing
         Dim whoisClient As TcpClient = New TcpClient
@@ -138,14 +150,7 @@ Public Class ymzhuce
             ' InStr gives positions, and Or on them is non-zero when any phrase is found.
             ' Availability is decided only by these three phrases in the lowercased reply.
             If InStr(LCase(xxjg), "no match for") Or InStr(LCase(xxjg), "not found") Or InStr(LCase(xxjg), "no matching record") Then
-                css.zhuxian(Sub()
-                                css.ListView1.Items(xh).SubItems(8).Text = "可注册"
-                                css.ListView1.Items(xh).SubItems(9).Text = "0天"
-                                css.ListView1.Items(xh).SubItems(10).Text = "0天"
-                                css.ListView1.Items(xh).SubItems(8).ForeColor = Color.Red
-                                css.ListView1.Items(xh).SubItems(9).ForeColor = Color.Red
-                                css.ListView1.Items(xh).SubItems(10).ForeColor = Color.Red
-                            End Sub)
+                kezhuce(css, xh)
 
                 ' While pdcomip is 0, the first free domain writes comip into data.txt, replacing
                 ' the text that follows the [zhip] marker. pdcomip is set first so later free
@@ -260,14 +265,7 @@ Public Class ymzhuce
             If InStr(xxjg, "服务器出错") Or InStr(LCase(xxjg), "exceeded") Then
                 css.zhuxian(Sub() css.ListView1.Items(xh).SubItems(8).Text = "服务器限制")
             ElseIf InStr(LCase(xxjg), "no match for") Or InStr(LCase(xxjg), "not found") Or InStr(LCase(xxjg), "no matching record") Then
-                css.zhuxian(Sub()
-                                css.ListView1.Items(xh).SubItems(8).Text = "可注册"
-                                css.ListView1.Items(xh).SubItems(9).Text = "0天"
-                                css.ListView1.Items(xh).SubItems(10).Text = "0天"
-                                css.ListView1.Items(xh).SubItems(8).ForeColor = Color.Red
-                                css.ListView1.Items(xh).SubItems(9).ForeColor = Color.Red
-                                css.ListView1.Items(xh).SubItems(10).ForeColor = Color.Red
-                            End Sub)
+                kezhuce(css, xh)
 
             ElseIf InStr(LCase(xxjg), "date:") Then
                 Dim tt() As String
